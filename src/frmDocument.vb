@@ -254,4 +254,21 @@ Partial Public Class frmDocument
     'Required by the Windows Form Designer
     Private components As System.ComponentModel.IContainer
 
+    Public Sub BestRect(ByRef dest As TRect, a As TRect, b As TRect)
+    End Sub
+    Public Sub BestRect(ByRef dest As Rectangle, a As Rectangle, b As Rectangle)
+    End Sub
+    Public Function GetSurroundRect() As TRect
+        Return New TRect
+    End Function
+    Public Function ScalePDFPoint(p As Point) As PointF
+        Return PointF.Empty
+    End Function
+    Public Function ScalePDFPoint(p As PointF) As PointF
+        Return PointF.Empty
+    End Function
+    Public Function ScalePDFValue(v As Single) As Single
+        Return v
+    End Function
+
 End Class

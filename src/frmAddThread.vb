@@ -1,0 +1,3 @@
+Public Class frmAddThread
+    Inherits Form
+End Class

@@ -1,0 +1,4 @@
+Public Class ucRuler
+    Inherits UserControl
+    Public Property Orientation As Integer
+End Class
