@@ -185,6 +185,7 @@ Namespace DevComponents.DotNetBar.Controls
         Public Event ValueChanged As EventHandler
 
         Public Sub New()
+            SetStyle(ControlStyles.SupportsTransparentBackColor, True)
             _track.AutoSize = False
             _track.TickStyle = TickStyle.None
             _track.Dock = DockStyle.Fill
@@ -271,7 +272,8 @@ Namespace DevComponents.DotNetBar.Controls
 
         Public Sub New()
             SetStyle(ControlStyles.UserPaint Or ControlStyles.AllPaintingInWmPaint Or
-                     ControlStyles.OptimizedDoubleBuffer Or ControlStyles.ResizeRedraw, True)
+                     ControlStyles.OptimizedDoubleBuffer Or ControlStyles.ResizeRedraw Or
+                     ControlStyles.SupportsTransparentBackColor, True)
             _timer.Interval = 100
             AddHandler _timer.Tick, AddressOf TimerTick
             Size = New Size(32, 32)
