@@ -31,6 +31,11 @@ Public Class clsGlobalPrefs
     Public TrailArtistSpace As Integer
     Public PDFPaperSize As String = "A4"
     Public ShowCurveNodes As Boolean = False
+    ''' <summary>
+    ''' The folder on the update server that holds version.txt, whatsnew.txt and lace8update.dat;
+    ''' it ends with a slash. It is not on the settings form: it is changed in Prefs.xml only.
+    ''' </summary>
+    Public UpdateServer As String = "https://updates.example/lace8/updates/"
 
     ''' <summary>
     ''' These are the defaults when Prefs.xml is absent or unreadable. XmlSerializer also runs this

@@ -376,7 +376,7 @@ Partial Public Class frmDocument
 
         ' A fresh GUID per command keeps each group distinct. Selected items that were already
         ' grouped move to the new group.
-        gid = Guid.NewGuid().ToString()
+        gid = System.Guid.NewGuid().ToString()
 
         For Each Li As clsLaceItem In Items
             If Li.Selected Then
@@ -428,6 +428,13 @@ Partial Public Class frmDocument
         Grid = clsGridParams.LoadDefault
         RulerPrefs = clsRulerPrefs.LoadDefault
         Layers = LaceLayers.LoadDefault
+        ' Without saved layer defaults LoadDefault gives Nothing: then the 20 numbered layers.
+        If Layers Is Nothing Then
+            Layers = New LaceLayers
+            For i = 0 To 19
+                Layers.LayerName(i) = My.Resources.Layer__ & (i + 1).ToString
+            Next
+        End If
 
         mdi = TryCast(Me.ParentForm, frmMain)
         If mdi Is Nothing Then

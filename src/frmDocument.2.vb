@@ -103,14 +103,14 @@ Partial Public Class frmDocument
     End Sub
     Public Sub PDFFillRect(ByRef pdf As WebSupergoo.ABCpdf7.Doc, ByVal left As Single, ByVal top As Single, ByVal width As Single, ByVal height As Single)
 
-        pdf.Rect.String = left.ToString & " " & top.ToString & " " & (left + width).ToString & " " & (top + height).ToString
+        pdf.Rect.String = GetPDFRectString(left, top, left + width, top + height)
         pdf.FillRect()
 
     End Sub
 
     Public Sub PDFrameRect(ByRef pdf As WebSupergoo.ABCpdf7.Doc, ByVal left As Single, ByVal top As Single, ByVal width As Single, ByVal height As Single)
 
-        pdf.Rect.String = left.ToString & " " & top.ToString & " " & (left + width).ToString & " " & (top + height).ToString
+        pdf.Rect.String = GetPDFRectString(left, top, left + width, top + height)
         pdf.FrameRect()
 
     End Sub
@@ -124,7 +124,7 @@ Partial Public Class frmDocument
         NormalisePoint(p1, pageheight)
         NormalisePoint(p2, pageheight)
 
-        pdf.Rect.String = p1.X.ToString & " " & p1.Y.ToString & " " & p2.X.ToString & " " & p2.Y.ToString
+        pdf.Rect.String = GetPDFRectString(p1.X, p1.Y, p2.X, p2.Y)
         pdf.AddImage(Item.Picture)
 
     End Sub

@@ -244,6 +244,7 @@ Partial Public Class frmDocument
                     pNFrom = CalcPDFArrowPoint(New Point(CInt(Fix(3 * awm + 0.5)), CInt(Fix(10 * awm + 0.5))), theta, ep)
                     content.Move(pNFrom.X, pNFrom.Y)
                     content.Line(ep.X, ep.Y)
+                    content.Stroke()
                 Case ArrowType.TRIANGLE_ARROW
                     Dim pts(2) As PointF
                     pts(0) = ep
@@ -261,6 +262,7 @@ Partial Public Class frmDocument
                     pNFrom = CalcPDFArrowPoint(New Point(CInt(Fix(2 * awm + 0.5)), CInt(Fix(4 * awm + 0.5))), theta, ep)
                     content.Move(pNFrom.X, pNFrom.Y)
                     content.Line(ep.X, ep.Y)
+                    content.Stroke()
                 Case ArrowType.TRIANGLE_SMALL_ARROW
                     Dim pts(2) As PointF
                     pts(0) = ep

@@ -18,14 +18,8 @@ Imports System.Windows.Forms
 Partial Public Class frmDocument
     Inherits DevComponents.DotNetBar.Office2007Form
 
-    ' Document variables
-    Public AddCurve() As Point 'Array to store curve points
-    ''' <summary>
-    ''' An array declared without bounds stays Nothing until it is assigned or ReDim'd, so reading
-    ''' Length or an element before then throws NullReferenceException. This array holds PointF, so
-    ''' it can carry fractional positions that the integer Point array above cannot.
-    ''' </summary>
-    Public DrawCurve() As PointF 'Array to store curve points
+    ' Document variables (AddCurve, DrawCurve, DocumentChanged and FileName are properties in
+    ' frmDocument.12.vb)
 
     ''' <summary>
     ''' These fields are WithEvents. Assigning a new object to one moves its Handles-clause handlers
@@ -111,16 +105,6 @@ Partial Public Class frmDocument
     Public WithEvents CommandSaveMotif As DevComponents.DotNetBar.Command
     Public WithEvents saveMotifDialog As System.Windows.Forms.SaveFileDialog
 
-    ''' <summary>
-    ''' Boolean fields start False, so a new form begins with no change marked and with no drawing,
-    ''' dragging, printing or export in progress.
-    ''' </summary>
-    Public DocumentChanged As Boolean
-    ''' <summary>
-    ''' This is Nothing until assigned. String.IsNullOrEmpty covers both that case and an empty
-    ''' name.
-    ''' </summary>
-    Public FileName As String
     ''' <summary>
     ''' This holds DateTime.MinValue until assigned, so elapsed time measured from it before then
     ''' comes out very large.
@@ -254,21 +238,66 @@ Partial Public Class frmDocument
     'Required by the Windows Form Designer
     Private components As System.ComponentModel.IContainer
 
+    ''' <summary>
+    ''' Sets dest to the normalised rectangle round a and b (like UnionRect), so BestRect(r, r, r)
+    ''' normalises r.
+    ''' </summary>
     Public Sub BestRect(ByRef dest As TRect, a As TRect, b As TRect)
+        dest = New TRect(Math.Min(Math.Min(a.left, a.right), Math.Min(b.left, b.right)),
+                         Math.Min(Math.Min(a.top, a.bottom), Math.Min(b.top, b.bottom)),
+                         Math.Max(Math.Max(a.left, a.right), Math.Max(b.left, b.right)),
+                         Math.Max(Math.Max(a.top, a.bottom), Math.Max(b.top, b.bottom)))
     End Sub
+
     Public Sub BestRect(ByRef dest As Rectangle, a As Rectangle, b As Rectangle)
+        dest = Rectangle.FromLTRB(Math.Min(Math.Min(a.Left, a.Right), Math.Min(b.Left, b.Right)),
+                                  Math.Min(Math.Min(a.Top, a.Bottom), Math.Min(b.Top, b.Bottom)),
+                                  Math.Max(Math.Max(a.Left, a.Right), Math.Max(b.Left, b.Right)),
+                                  Math.Max(Math.Max(a.Top, a.Bottom), Math.Max(b.Top, b.Bottom)))
     End Sub
+
+    ''' <summary>
+    ''' The rectangle (document units) round all selected items: their start points, the end points
+    ''' of lines, curved gimps, leaves and the later types, the nodes of smooth curves and the
+    ''' extent of text. With nothing selected it is an empty rectangle at (0, 0).
+    ''' </summary>
     Public Function GetSurroundRect() As TRect
-        Return New TRect
-    End Function
-    Public Function ScalePDFPoint(p As Point) As PointF
-        Return PointF.Empty
-    End Function
-    Public Function ScalePDFPoint(p As PointF) As PointF
-        Return PointF.Empty
-    End Function
-    Public Function ScalePDFValue(v As Single) As Single
-        Return v
+        Dim r As TRect = Nothing
+        Dim g As Graphics = Nothing
+        For Each i As clsLaceItem In Items
+            If Not i.Selected Then Continue For
+            Dim pts As New List(Of Point)
+            If i.Type = LaceItemType.LACEITEM_SUPERCURVE Then
+                For Each e As ilsPoint In i.Elements
+                    pts.Add(e.Point)
+                Next
+            Else
+                pts.Add(i.StartPt)
+                If i.Type = LaceItemType.LACEITEM_GIMP OrElse i.Type = LaceItemType.LACEITEM_CURVEDGIMP OrElse
+                   i.Type = LaceItemType.LACEITEM_LEAF OrElse (i.Type > 6 AndAlso i.Type <> LaceItemType.LACEITEM_TEXT) Then
+                    pts.Add(i.EndPt)
+                End If
+                If i.Type = LaceItemType.LACEITEM_TEXT Then
+                    ' The text's size is measured in pixels at the current zoom.
+                    If g Is Nothing Then g = screen.CreateGraphics
+                    Dim t As TRect = clsLaceItem.GetTextRect(Me, g, i, "")
+                    pts.Add(New Point(i.StartPt.X + CInt(t.Width * 6 / ScaleFactor), i.StartPt.Y + CInt(t.Height * 6 / ScaleFactor)))
+                End If
+            End If
+            For Each p As Point In pts
+                If r Is Nothing Then
+                    r = New TRect(p, p)
+                Else
+                    r.left = Math.Min(r.left, p.X)
+                    r.top = Math.Min(r.top, p.Y)
+                    r.right = Math.Max(r.right, p.X)
+                    r.bottom = Math.Max(r.bottom, p.Y)
+                End If
+            Next
+        Next
+        If g IsNot Nothing Then g.Dispose()
+        If r Is Nothing Then r = New TRect
+        Return r
     End Function
 
 End Class

@@ -64,6 +64,7 @@ Public Class frmPleaseWait
                     End If
 
                     Dim u As New frmUpdate
+                    u.fmain = fmain
                     u.currentversion = curversion
                     u.newversion = newversion
                     u.whatsnew = whatsnew

@@ -5,6 +5,10 @@ Public Class frmUpdate
     Public currentversion As String
     Public newversion As String
     Public whatsnew As String
+    ''' <summary>
+    ''' Must be set before the download starts: its gPrefs.UpdateServer names the server.
+    ''' </summary>
+    Public fmain As frmMain
     Private Sub frmDotDash_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
 
         lblCurrentVersion.Text = currentversion
@@ -29,7 +33,7 @@ Public Class frmUpdate
         AddHandler tmp.DownloadProgressChanged, AddressOf client_ProgressChanged
         AddHandler tmp.DownloadFileCompleted, AddressOf client_DownloadCompleted
 
-        tmp.DownloadFileAsync(New Uri("https://updates.example/lace8/updates/lace8update.dat"), downloadfile)
+        tmp.DownloadFileAsync(New Uri(fmain.gPrefs.UpdateServer & "lace8update.dat"), downloadfile)
         cmdDownload.Text = My.Resources.Download_in_Progress__
         cmdDownload.Enabled = False
     End Sub

@@ -9,6 +9,13 @@ Public Module modEnums
         Angled = 2
         User = 3
         Polar = 4
+        ' Legacy (.lc5 to .lc7) grid codes. Loading remaps them (see OpenFile), and the grid
+        ' geometry in snap treats the three grounds as angled grids at 56, 60 and 72 degrees and
+        ' Centre_Square as polar.
+        Ground_Square = 5
+        Ground_Triangle = 6
+        Ground_Hexagon = 7
+        Centre_Square = 8
     End Enum
 
     Public Enum GridGround As Byte
@@ -36,10 +43,14 @@ Public Module modEnums
 
 
     ''' <summary>
-    ''' Each value equals the ToolType value of the same name. Tool numbers with no item here (10,
-    ''' 11, 13 to 15, 18, 19) are tool-only.
+    ''' Each value equals the ToolType value of the same name. Tool numbers with no item here (11,
+    ''' 13, 15, 18, 19) are tool-only; 10 (the fill tool) is LACEITEM_STAR, which is stored as a
+    ''' shape. The aliases CURVE (= FAN) and W_THICK_LINE (= ARROW) are XmlIgnore'd so that the
+    ''' XML keeps one name per value.
     ''' </summary>
     Public Enum LaceItemType As Byte
+        ' Legacy undefined type; OpenFile loads it as a dot.
+        LACEITEM_UNDEFINED = 0
         LACEITEM_DOT = 1
         LACEITEM_GIMP = 2
         LACEITEM_CURVEDGIMP = 3
@@ -53,6 +64,25 @@ Public Module modEnums
         LACEITEM_LASSOO = 16
         LACEITEM_ARROW = 17
         LACEITEM_PICTURE = 20
+        LACEITEM_STAR = 10
+        ' Upper bound of the item types the duplicate search compares (DOT to FAN).
+        <System.Xml.Serialization.XmlIgnore()> LACEITEM_CURVE = 7
+        ' DrawItem holds the arrow drawing under this name.
+        <System.Xml.Serialization.XmlIgnore()> LACEITEM_W_THICK_LINE = 17
+        ' Types DrawItem names but draws nothing for (LACEITEM_GRID draws a dashed line).
+        LACEITEM_EMBLEM = 21
+        LACEITEM_WIREFRAME = 22
+        LACEITEM_LETTER = 23
+        LACEITEM_NUMBER = 24
+        LACEITEM_GRID = 25
+        LACEITEM_LOOP = 26
+        LACEITEM_P_THICK_LINE = 27
+        LACEITEM_HOR_LINE = 28
+        LACEITEM_VERT_LINE = 29
+        ' End-of-items record type of legacy .lc5 to .lc7 designs (Read returns False for it).
+        LACEITEM_FREEHAND = 14
+        ' End-of-items record type of legacy .lcm motif files.
+        ControlObject = 255
     End Enum
 
     Public Enum UndoType As Byte
@@ -83,6 +113,16 @@ Public Module modEnums
         TOOL_BGADJUST = 18
         TOOL_FREEFILL = 19
         TOOL_PICTURE = 20
+        ' Supercurve nodes are edited with the pointer tool.
+        TOOL_EDIT = 0
+    End Enum
+
+    ''' <summary>
+    ''' Text groups held in clsLaceItem.TextType: 0 is design text (annotation); higher values
+    ''' (1 = watermark) take the second font record of a version 7 file.
+    ''' </summary>
+    Public Enum ElementGroup As Byte
+        TEXTGROUP_DESIGN = 0
     End Enum
 
     Public Enum ArrowType As Byte
