@@ -44,6 +44,21 @@ Public Class frmMain
             Next
             PendingFiles.Clear()
         End If
+        ' The About box, which is also the registration prompt, unless "Show on startup" was
+        ' cleared.
+        If Not clsLaceUser.LoadDefault().Hide Then
+            Dim a As New frmAbout
+            a.mdi = Me
+            a.ShowDialog(Me)
+        End If
+        ' The quiet check reports only an update. OK means the updater has started, so the
+        ' program closes for it.
+        If gPrefs.CheckUpdatesAutomatically Then
+            Dim w As New frmPleaseWait
+            w.fmain = Me
+            w.showuptodate = False
+            If w.ShowDialog(Me) = DialogResult.OK Then Close()
+        End If
     End Sub
 
     ''' <summary>
@@ -317,8 +332,20 @@ Public Class frmMain
         Return True
     End Function
 
+    ''' <summary>
+    ''' True when the update server (gPrefs.UpdateServer) answers at all, even with an error page.
+    ''' </summary>
     Public Function IsConnectionAvailable() As Boolean
-        Return System.Net.NetworkInformation.NetworkInterface.GetIsNetworkAvailable()
+        Try
+            Dim req As System.Net.WebRequest = System.Net.WebRequest.Create(gPrefs.UpdateServer)
+            req.Timeout = 10000
+            req.GetResponse().Close()
+            Return True
+        Catch ex As System.Net.WebException
+            Return ex.Response IsNot Nothing
+        Catch ex As Exception
+            Return False
+        End Try
     End Function
 
     ''' <summary>
@@ -328,7 +355,7 @@ Public Class frmMain
     Public Function readwebfile(name As String) As String
         Try
             Using client As New System.Net.WebClient
-                Return client.DownloadString("https://updates.example/lace8/updates/" & name)
+                Return client.DownloadString(gPrefs.UpdateServer & name)
             End Using
         Catch ex As Exception
             Return "ERROR"
@@ -381,6 +408,7 @@ Public Class frmMain
     End Sub
 
     Private Sub cmdPrint_Click(sender As Object, e As EventArgs) Handles cmdPrint.Click
+        ActiveDocument()?.PrintDesign()
     End Sub
 
     ''' <summary>
