@@ -53,3 +53,31 @@ Public Class OwnTypesTests
         Assert.Equal("A3", p2.PDFPaperSize)
     End Sub
 End Class
+
+Public Class SnapTests
+    <Fact>
+    Public Sub SnapGoesToTheNearestPointOfASquareAndAPolarGrid()
+        Dim m = StartMain()
+        Try
+            Dim doc = ActiveDoc(m)
+            doc.SnapIsGlobal = True
+            doc.Grid.Type = modEnums.GridType.Straight
+            Dim p As New Point(40, 33)
+            snap.SnapToGrid(doc, p, True)
+            Assert.Equal(New Point(36, 36), p)
+
+            doc.Grid.Snap = False
+            p = New Point(40, 33)
+            snap.SnapToGrid(doc, p, False)
+            Assert.Equal(New Point(40, 33), p)
+
+            doc.Grid.Type = modEnums.GridType.Polar
+            Dim onRing = snap.PolarPoint(doc, 40, 10)
+            p = New Point(onRing.X + 3, onRing.Y - 2)
+            SnapToGrid(doc, p, True)
+            Assert.Equal(onRing, p)
+        Finally
+            Close(m)
+        End Try
+    End Sub
+End Class

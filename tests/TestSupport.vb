@@ -14,6 +14,12 @@ Module TestSupport
     ''' </summary>
     Public Function StartMain() As frmMain
         NewSettingsFolder()
+        ' No About box and no update check at start.
+        Dim u As New clsLaceUser With {.Hide = True}
+        u.SaveDefault()
+        Dim p = clsGlobalPrefs.LoadDefault()
+        p.CheckUpdatesAutomatically = False
+        p.SaveDefault()
         Dim m As New frmMain()
         m.Show()
         Pump()
