@@ -133,6 +133,8 @@ Namespace DevComponents.DotNetBar.Controls
         Public Property FocusCuesEnabled As Boolean = True
         Public Property OnBackColor As Color = Color.LightGreen
         Public Property OffBackColor As Color = Color.LightGray
+        Public Property OnText As String = "ON"
+        Public Property OffText As String = "OFF"
 
         Public Property Value As Boolean
             Get
@@ -161,7 +163,7 @@ Namespace DevComponents.DotNetBar.Controls
                 format.Alignment = StringAlignment.Center
                 format.LineAlignment = StringAlignment.Center
                 Using fore As New SolidBrush(ForeColor)
-                    e.Graphics.DrawString(If(_value, "ON", "OFF"), Font, fore, bounds, format)
+                    e.Graphics.DrawString(If(_value, OnText, OffText), Font, fore, bounds, format)
                 End Using
             End Using
             MyBase.OnPaint(e)

@@ -41,6 +41,12 @@ Namespace DevComponents.DotNetBar
         Public Property ColorSchemeStyle As eDotNetBarStyle
         Public ReadOnly Property Style As New ItemStyleFrame()
 
+        Protected Overrides Sub OnPaint(e As PaintEventArgs)
+            MyBase.OnPaint(e)
+            TextRenderer.DrawText(e.Graphics, Text, Font, ClientRectangle, ForeColor,
+                                  TextFormatFlags.Left Or TextFormatFlags.VerticalCenter Or TextFormatFlags.WordBreak)
+        End Sub
+
     End Class
 
 End Namespace

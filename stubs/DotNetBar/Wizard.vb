@@ -12,6 +12,7 @@ Namespace DevComponents.DotNetBar
 
         Private ReadOnly _pages As New List(Of WizardPage)
         Private ReadOnly _buttonBar As New FlowLayoutPanel()
+        Private ReadOnly _header As New Label()
         Private ReadOnly _backButton As Button
         Private ReadOnly _nextButton As Button
         Private ReadOnly _finishButton As Button
@@ -28,6 +29,10 @@ Namespace DevComponents.DotNetBar
             _nextButton = AddButton("Next >", AddressOf NextClick)
             _backButton = AddButton("< Back", AddressOf BackClick)
             Controls.Add(_buttonBar)
+            _header.Dock = DockStyle.Top
+            _header.Height = 48
+            _header.Padding = New Padding(8, 4, 8, 4)
+            Controls.Add(_header)
         End Sub
 
         Public ReadOnly Property WizardPages As WizardPageCollection
@@ -56,6 +61,7 @@ Namespace DevComponents.DotNetBar
             If _index < 0 Then Return
             Dim page = _pages(_index)
             Dim last = _pages.Count - 1
+            _header.Text = page.PageTitle & vbCrLf & page.PageDescription
             _backButton.Enabled = _index > 0 AndAlso page.BackButtonEnabled <> eWizardButtonState.False
             _nextButton.Enabled = _index < last AndAlso page.NextButtonEnabled <> eWizardButtonState.False
             _finishButton.Enabled = page.FinishButtonEnabled = eWizardButtonState.True OrElse
@@ -126,8 +132,31 @@ Namespace DevComponents.DotNetBar
         Public Event NextButtonClick As CancelEventHandler
         Public Event FinishButtonClick As CancelEventHandler
 
+        Private _pageTitle As String = ""
+        Private _pageDescription As String = ""
+
         Public Property AntiAlias As Boolean
         Public Property InteriorPage As Boolean
+
+        Public Property PageTitle As String
+            Get
+                Return _pageTitle
+            End Get
+            Set(value As String)
+                _pageTitle = value
+                UpdateWizard()
+            End Set
+        End Property
+
+        Public Property PageDescription As String
+            Get
+                Return _pageDescription
+            End Get
+            Set(value As String)
+                _pageDescription = value
+                UpdateWizard()
+            End Set
+        End Property
         Public ReadOnly Property Style As New ElementStyle()
         Public ReadOnly Property StyleMouseDown As New ElementStyle()
         Public ReadOnly Property StyleMouseOver As New ElementStyle()
