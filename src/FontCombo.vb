@@ -19,9 +19,9 @@ Public Class FontCombo
     End Sub
 
     ''' <summary>
-    ''' Fills the list with the installed font family names. With clear = True the list is emptied
-    ''' first; otherwise names are only added to an empty list. The names are read once and kept
-    ''' in Globals.g_FontNames.
+    ''' Fills the list with the installed font family names, sorted. With clear = True the list is
+    ''' emptied first; otherwise names are only added to an empty list. The names are read once
+    ''' and kept in Globals.g_FontNames.
     ''' </summary>
     Public Sub Populate(clear As Boolean)
         If clear Then Items.Clear()
@@ -33,6 +33,7 @@ Public Class FontCombo
                     g_FontNames.Add(ff.Name)
                 Next
             End Using
+            g_FontNames.Sort()
         End If
         If g_FontNames.Count = 0 Then
             MsgBox(My.Resources.Cannot_locate_any_Windows_fonts__)
