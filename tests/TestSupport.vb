@@ -30,6 +30,36 @@ Module TestSupport
         Return CType(m.ActiveMdiChild, frmDocument)
     End Function
 
+    ''' <summary>
+    ''' Runs action, answering each modal window it opens (dialogs and message boxes) with what
+    ''' answer gives for it (it may fill the window in first). Gives the captions of those windows.
+    ''' </summary>
+    Public Function Answering(action As Action, Optional answer As Func(Of Form, DialogResult) = Nothing) As List(Of String)
+        Dim seen As New List(Of String)
+        Dim done As New HashSet(Of Form)
+        Dim t As New Timer With {.Interval = 150}
+        AddHandler t.Tick, Sub()
+                               For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                   If f.Modal AndAlso f.Visible AndAlso done.Add(f) Then
+                                       seen.Add(f.Text)
+                                       f.DialogResult = If(answer Is Nothing, DialogResult.OK, answer(f))
+                                   End If
+                               Next
+                           End Sub
+        t.Start()
+        Try
+            action()
+        Finally
+            t.Dispose()
+        End Try
+        Return seen
+    End Function
+
+    ''' <summary>A control of a form by name, wherever it sits.</summary>
+    Public Function Find(Of T As Control)(f As Control, name As String) As T
+        Return CType(f.Controls.Find(name, True)(0), T)
+    End Function
+
     Public Sub Pump()
         For i As Integer = 1 To 5
             Application.DoEvents()
