@@ -85,7 +85,8 @@ Partial Public Class frmDocument
 
     Private Sub frmDocument_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         Dim frm As frmMain
-        frm = TryCast(Me.ParentForm, frmMain)
+        ' Under Mono a closed MDI child has no ParentForm any more; MdiParent is still set.
+        frm = TryCast(Me.MdiParent, frmMain)
         frm.lblStatusSelected.Text = ""
         Me.FormDeactivated()
     End Sub

@@ -487,9 +487,15 @@ Public Class frmMain
     End Sub
 
     Private Sub cmdBackupMotifs_Click(sender As Object, e As EventArgs) Handles cmdBackupMotifs.Click
+        Dim doc As frmDocument = ActiveDocument()
+        If doc Is Nothing Then Exit Sub
+        doc.BackupMotifs()
     End Sub
 
     Private Sub cmdRestoreMotifs_Click(sender As Object, e As EventArgs) Handles cmdRestoreMotifs.Click
+        Dim doc As frmDocument = ActiveDocument()
+        If doc Is Nothing Then Exit Sub
+        doc.RestoreMotifs()
     End Sub
 
     ''' <summary>
@@ -500,6 +506,32 @@ Public Class frmMain
         f.fmain = Me
         f.showuptodate = True
         If f.ShowDialog(Me) = DialogResult.OK Then Close()
+    End Sub
+
+#End Region
+
+#Region "Grid dot size and lines"
+
+    ' Dot sizes and line styles are each a group of check boxes of which one is checked. Clicking
+    ' one unchecks the others; their commands then run too and leave the grid alone, since they
+    ' act only when checked.
+    Private Sub DotSize_Click(sender As Object, e As EventArgs) Handles chkTinyDots.Click, chkStandardDots.Click, chkLargeDots.Click
+        CheckOneOf(DirectCast(sender, CheckBoxItem), chkTinyDots, chkStandardDots, chkLargeDots)
+    End Sub
+
+    Private Sub Lines_Click(sender As Object, e As EventArgs) Handles chkNoLines.Click, chkStandardLines.Click, chkTambourLines.Click
+        CheckOneOf(DirectCast(sender, CheckBoxItem), chkNoLines, chkStandardLines, chkTambourLines)
+    End Sub
+
+    Private Sub CheckOneOf(clicked As CheckBoxItem, ParamArray group() As CheckBoxItem)
+        ' A click on the checked one leaves it checked.
+        If Not clicked.Checked Then
+            clicked.Checked = True
+            Exit Sub
+        End If
+        For Each c As CheckBoxItem In group
+            If c IsNot clicked Then c.Checked = False
+        Next
     End Sub
 
 #End Region
