@@ -60,6 +60,37 @@ Module TestSupport
         Return CType(f.Controls.Find(name, True)(0), T)
     End Function
 
+    ''' <summary>A new item of the document, added as the program adds one (with undo).</summary>
+    Public Function AddItem(doc As frmDocument, type As LaceItemType, startPt As Point, endPt As Point) As clsLaceItem
+        Dim itm As New clsLaceItem(doc, doc.GUID, type, startPt, endPt)
+        itm.Colour = Color.Black
+        doc.Items.Add(itm)
+        Return itm
+    End Function
+
+    ''' <summary>A left click on the canvas at p (canvas pixels), as the canvas passes it on.</summary>
+    Public Sub ClickAt(doc As frmDocument, p As Point)
+        doc.DocLeftMouseDown(doc.screen, New MouseEventArgs(MouseButtons.Left, 1, p.X, p.Y, 0))
+        doc.DocLeftMouseUp(doc.screen, New MouseEventArgs(MouseButtons.Left, 1, p.X, p.Y, 0))
+        Pump()
+    End Sub
+
+    ''' <summary>A left-button drag on the canvas from a to b, moving through a few points.</summary>
+    Public Sub DragFromTo(doc As frmDocument, a As Point, b As Point)
+        doc.DocLeftMouseDown(doc.screen, New MouseEventArgs(MouseButtons.Left, 1, a.X, a.Y, 0))
+        For i As Integer = 1 To 4
+            doc.DocMouseMove(doc.screen, New MouseEventArgs(MouseButtons.Left, 0, a.X + (b.X - a.X) * i \ 4, a.Y + (b.Y - a.Y) * i \ 4, 0))
+        Next
+        doc.DocLeftMouseUp(doc.screen, New MouseEventArgs(MouseButtons.Left, 1, b.X, b.Y, 0))
+        Pump()
+    End Sub
+
+    Public Sub RightClickAt(doc As frmDocument, p As Point)
+        doc.DocRightMouseDown(doc.screen, New MouseEventArgs(MouseButtons.Right, 1, p.X, p.Y, 0))
+        doc.DocLeftMouseUp(doc.screen, New MouseEventArgs(MouseButtons.Right, 1, p.X, p.Y, 0))
+        Pump()
+    End Sub
+
     Public Sub Pump()
         For i As Integer = 1 To 5
             Application.DoEvents()
