@@ -780,7 +780,7 @@ Public Class clsLaceItem
         doc.ScaleFactor = sf
 
         If doc.ExportActive Then
-            canvas.Clip = Nothing
+            canvas.ResetClip()
         End If
 
 

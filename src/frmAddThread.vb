@@ -1,6 +1,5 @@
 Imports System.IO
 Imports System.Xml.Serialization
-Imports DevComponents.DotNetBar
 
 ''' <summary>
 ''' Adds a thread, a name and its wraps per cm, to the end of Threads.xml in AppSettingsFolder

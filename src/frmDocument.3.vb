@@ -583,7 +583,7 @@ Partial Public Class frmDocument
                 itm.Selected = False
             End If
         Next
-        Items.RemoveAll(Function(itm As clsLaceItem) itm.Selected AndAlso itm.Type <> LaceItemType.LACEITEM_TEXT AndAlso itm.Type <> LaceItemType.LACEITEM_SHAPE AndAlso itm.Type <> LaceItemType.LACEITEM_PICTURE)
+        Items.RemoveAll(Function(itm As clsLaceItem) itm.DeleteIt)
         For Each itm In nitems
             Items.Add(New clsLaceItem(itm))
             SaveUndo(itm, UndoType.UNDO_ADD, TopUndo)
@@ -594,13 +594,13 @@ Partial Public Class frmDocument
     End Sub
 
     ''' <summary>
-    ''' Goes through a Point and hands back a new ilsPoint, so the caller's variable is replaced
-    ''' rather than changed in place.
+    ''' Goes through a Point and writes the result back into p, so a curve node changes in place
+    ''' (DoPaste passes the For Each variable over Elements).
     ''' </summary>
     Public Sub ModForPaste(ByRef p As ilsPoint, ByVal PPAngle As Double, ByVal PPRadial As Integer)
         Dim pt As New Point(p.Point)
         ModForPaste(pt, PPAngle, PPRadial)
-        p = New ilsPoint(pt)
+        p.x = pt.X : p.y = pt.Y
     End Sub
 
     Public Sub ModForPaste(ByRef p As Point, ByVal PPAngle As Double, ByVal PPRadial As Integer)

@@ -4,7 +4,6 @@ Option Explicit On
 Imports System.Drawing.Imaging
 Imports System.IO
 Imports WebSupergoo.ABCpdf7
-Imports DevComponents.DotNetBar
 
 Partial Public Class frmDocument
     Inherits DevComponents.DotNetBar.Office2007Form
@@ -256,11 +255,12 @@ Partial Public Class frmDocument
         Dim DesignHeight As Single = ScalePDFValue(Extent.Height)
         Dim margin As Single
 
+        ' Margins and the exact page size are whole points, as SetPageClip rounds its rectangle.
         If PaperSize = "" Then
-            margin = ExactMarginMM * PointsPerMM
-            pdf.MediaBox.String = GetPDFRectString(0, 0, DesignWidth + 2 * margin, DesignHeight + 2 * margin)
+            margin = CSng(Math.Round(ExactMarginMM * PointsPerMM))
+            pdf.MediaBox.String = GetPDFRectString(0, 0, CSng(Math.Ceiling(DesignWidth + 2 * margin)), CSng(Math.Ceiling(DesignHeight + 2 * margin)))
         Else
-            margin = PaperMarginMM * PointsPerMM
+            margin = CSng(Math.Round(PaperMarginMM * PointsPerMM))
             pdf.MediaBox.String = PaperSize
             If Not Portrait Then pdf.MediaBox.String = GetPDFRectString(0, 0, CSng(pdf.MediaBox.Height), CSng(pdf.MediaBox.Width))
         End If
@@ -348,7 +348,8 @@ Partial Public Class frmDocument
 
     ''' <summary>
     ''' The box round the items, in design units: their points, the control points of curves, fans
-    ''' and leaves, and room for dots, tallies, arrow heads and text.
+    ''' and leaves, and room for dots, tallies, arrow heads, pen widths and text. PDFScaleFactor
+    ''' must be set.
     ''' </summary>
     Private Function ExportExtent(ByVal ExportItems As List(Of clsLaceItem)) As RectangleF
         Dim mf As frmMain = TryCast(ParentForm, frmMain)
@@ -428,6 +429,8 @@ Partial Public Class frmDocument
                         pts.Add(Item.StartPt)
                         pts.Add(Item.EndPt)
                 End Select
+                ' Half the pen width the PDF draws the item with.
+                pad += Item.Width * PointsPerWidthUnit / 2 / PDFScaleFactor
                 For Each p As PointF In pts
                     minX = Math.Min(minX, p.X - pad)
                     minY = Math.Min(minY, p.Y - pad)
@@ -470,7 +473,10 @@ Partial Public Class frmDocument
                     Dim Item As New clsLaceItem(itm)
                     ' Drawn off the screen: text and pictures take no scroll offset.
                     Item.ItemIsMotifing = True
-                    Item.Width = Math.Max(1, CInt(Math.Round(Item.Width * PointsPerWidthUnit * Resolution / 72.0)))
+                    ' A leaf's Width is its depth, not a pen width.
+                    If Item.Type <> LaceItemType.LACEITEM_LEAF Then
+                        Item.Width = Math.Max(1, CInt(Math.Round(Item.Width * PointsPerWidthUnit * Resolution / 72.0)))
+                    End If
                     If Item.Type = LaceItemType.LACEITEM_SUPERCURVE Then
                         For Each p As ilsPoint In Item.Elements
                             p.Offset(offx, offy)
