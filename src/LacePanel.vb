@@ -43,11 +43,11 @@ Public Class LacePanel
     Public OriginDragPoint As Point = New Point(-1, -1)
     Public LastMousePos As Point
 
-    ' The previews are drawn with R2_NOTXORPEN, and drawing one twice takes it away again. Here a
-    ' preview figure goes into xorFigures and the same figure drawn again comes out, and OnPaint
-    ' draws the list over the picture of the design (picture), which only a repaint asked for by
-    ' others renews. So no figure stays behind once its second draw has come, and none is lost
-    ' when the design is repainted in between.
+    ' The previews are drawn with R2_NOTXORPEN: drawn twice, a figure is gone again. Here such a
+    ' figure goes into xorFigures, and the same figure drawn again comes out of it; OnPaint draws
+    ' the list over the picture of the design (picture), which is painted anew only when others
+    ' ask for a repaint. The list outlives those repaints while a job draws previews and is
+    ' emptied after it, so a preview whose second draw never comes leaves no ghost.
     Private Class XorFigure
         Public Kind As FigureKind
         Public Pts As PointF()
@@ -171,6 +171,26 @@ Public Class LacePanel
         Dim d As frmDocument = Doc
         If d IsNot Nothing Then d.frmDocument_MouseWheel(Me, e)
     End Sub
+
+    ' The wheel message stops here: passed on, it would reach the form's own wheel handler too and
+    ' zoom twice.
+    Protected Overrides Sub WndProc(ByRef m As Message)
+        Const WM_MOUSEWHEEL As Integer = &H20A
+        If m.Msg = WM_MOUSEWHEEL Then
+            Dim p As Point = PointToClient(MousePosition)
+            OnMouseWheel(New HandledMouseEventArgs(MouseButtons.None, 0, p.X, p.Y, Word(m.WParam.ToInt64 >> 16)))
+            m.Result = IntPtr.Zero
+            Return
+        End If
+        MyBase.WndProc(m)
+    End Sub
+
+    ' The signed low 16 bits.
+    Private Shared Function Word(v As Long) As Integer
+        Dim w As Integer = CInt(v And &HFFFF)
+        If w > 32767 Then w -= 65536
+        Return w
+    End Function
 
     Protected Overrides Sub OnScroll(se As ScrollEventArgs)
         MyBase.OnScroll(se)
@@ -557,13 +577,13 @@ Public Class LacePanel
                 ' The design starts at global (0, 0).
                 Dim origin As New Point(0, 0)
                 ToScreen(d, origin, False)
-                g.IntersectClip(New Rectangle(origin.X, origin.Y, 1000000, 1000000))
+                g.IntersectClip(Rectangle.FromLTRB(origin.X, origin.Y, Math.Max(origin.X, ClientSize.Width), Math.Max(origin.Y, ClientSize.Height)))
                 Dim docClip As Region = g.Clip
                 Dim cl As Double = CornerLine(d)
                 For Each mirrored As Boolean In If(cl >= 0, New Boolean() {False, True}, New Boolean() {False})
                     If cl >= 0 Then
                         g.Clip = docClip.Clone()
-                        g.IntersectClip(CornerZone(d, cl, mirrored))
+                        g.IntersectClip(CornerZone(d, cl, mirrored, area))
                     End If
                     DrawLatticeLines(d, g, area, mirrored)
                 Next
@@ -576,21 +596,28 @@ Public Class LacePanel
         End Try
     End Sub
 
-    ' The client-pixel area of one side of a corner grid's line x + y = cl.
-    Private Function CornerZone(d As frmDocument, cl As Double, mirrored As Boolean) As Region
-        Dim c As Integer = CInt(cl)
-        Dim big As Integer = 1000000
-        Dim pts As Point()
-        If mirrored Then
-            pts = {New Point(c, 0), New Point(big, 0), New Point(big, big), New Point(0, big), New Point(0, c)}
-        Else
-            pts = {New Point(-big, -big), New Point(c + big, -big), New Point(-big, c + big)}
-        End If
-        For i As Integer = 0 To pts.Length - 1
-            ToScreen(d, pts(i), False)
+    ' The client-pixel area of one side of a corner grid's line x + y = cl, inside area (global):
+    ' area cut by the line. A path region as large as the design would be too big for GDI+.
+    Private Function CornerZone(d As frmDocument, cl As Double, mirrored As Boolean, area As Rectangle) As Region
+        Dim corners As PointF() = {New PointF(area.Left, area.Top), New PointF(area.Right, area.Top), New PointF(area.Right, area.Bottom), New PointF(area.Left, area.Bottom)}
+        Dim side = Function(p As PointF) If(mirrored, p.X + p.Y - cl, cl - p.X - p.Y)
+        Dim pts As New List(Of PointF)
+        For i As Integer = 0 To 3
+            Dim a As PointF = corners(i), b As PointF = corners((i + 1) Mod 4)
+            If side(a) >= 0 Then pts.Add(a)
+            If (side(a) >= 0) <> (side(b) >= 0) Then
+                Dim t As Double = side(a) / (side(a) - side(b))
+                pts.Add(New PointF(CSng(a.X + (b.X - a.X) * t), CSng(a.Y + (b.Y - a.Y) * t)))
+            End If
+        Next
+        If pts.Count < 3 Then Return New Region(Rectangle.Empty)
+        For i As Integer = 0 To pts.Count - 1
+            Dim p As PointF = pts(i)
+            ToScreenF(d, p, False)
+            pts(i) = p
         Next
         Dim path As New GraphicsPath()
-        path.AddPolygon(pts)
+        path.AddPolygon(pts.ToArray())
         Return New Region(path)
     End Function
 
@@ -684,10 +711,16 @@ Public Class LacePanel
             Dim stepPx As Double = Math.Min(GridXF(d), GridYF(d)) * ZoomOf(d)
             If stepPx < 2 Then thin = 2 * CInt(Math.Ceiling(2 / stepPx))
         End If
+        ' Near a polar grid's centre its points crowd together on screen: one dot per 2 pixels.
+        Dim drawn As New HashSet(Of Long)
         Using br As New SolidBrush(d.Grid.DotColor)
             For Each p As Point In GridPoints(d, area)
                 Dim ok As Boolean = True
-                If Not polar Then
+                If polar Then
+                    Dim s As Point = p
+                    ToScreen(d, s, False)
+                    ok = drawn.Add(CLng(s.X \ 2) * 1000000 + s.Y \ 2)
+                Else
                     Dim i, j As Integer, mirrored As Boolean
                     LatticeIndex(d, p, i, j, mirrored)
                     ok = GroundPin(d, i, j) AndAlso Modulo(i, thin) = 0 AndAlso Modulo(j, thin) = 0
@@ -797,10 +830,12 @@ Public Class LacePanel
             End If
         Next
         Dim rOut As Double = PolarRingRadius(d, rings)
+        ' The spokes start where they are 3 pixels apart on screen, so the centre stays readable.
+        Dim rIn As Double = Math.Min(rOut, 3 * 6 / ZoomOf(d) * PolarSpokes / (2 * Math.PI))
         For s As Integer = 0 To spokes - 1
             Dim a As Double = PolarSpokeAngle(d, s)
             Using p As Pen = LinePen(d, s)
-                GlobalLine(d, g, p, c.X, c.Y, c.X + rOut * Math.Cos(a), c.Y + rOut * Math.Sin(a) * ratio)
+                GlobalLine(d, g, p, c.X + rIn * Math.Cos(a), c.Y + rIn * Math.Sin(a) * ratio, c.X + rOut * Math.Cos(a), c.Y + rOut * Math.Sin(a) * ratio)
             End Using
         Next
     End Sub
@@ -815,16 +850,17 @@ Public Class LacePanel
             If item.Type = LaceItemType.LACEITEM_DOT AndAlso item.Layer = d.Layers.CurrentLayer Then taken.Add(item.StartPt)
         Next
         Dim first As Boolean = True
+        Dim inside = RegionTest(rgn, area)
         For Each p As Point In GridPoints(d, area)
             Dim i, j As Integer, mirrored As Boolean
             LatticeIndex(d, p, i, j, mirrored)
-            If rgn.IsVisible(p) AndAlso GroundPin(d, i, j) AndAlso Not taken.Contains(p) Then
+            If inside(p) AndAlso GroundPin(d, i, j) AndAlso Not taken.Contains(p) Then
                 taken.Add(p)
                 AddFillItem(d, g, New clsLaceItem(d, d.GUID, LaceItemType.LACEITEM_DOT, p, p), "", first)
             End If
         Next
         For Each u As Point() In RoseUnits(d, area)
-            If rgn.IsVisible(u(1)) AndAlso rgn.IsVisible(u(2)) AndAlso rgn.IsVisible(u(3)) AndAlso rgn.IsVisible(u(4)) Then
+            If inside(u(1)) AndAlso inside(u(2)) AndAlso inside(u(3)) AndAlso inside(u(4)) Then
                 Dim group As String = System.Guid.NewGuid.ToString
                 AddFillItem(d, g, New clsLaceItem(d, d.GUID, LaceItemType.LACEITEM_ROSEGROUND, u(0), u(0)), group, first)
                 AddFillItem(d, g, New clsLaceItem(d, d.GUID, LaceItemType.LACEITEM_GIMP, u(1), u(3)), group, first)
@@ -834,6 +870,21 @@ Public Class LacePanel
             End If
         Next
     End Sub
+
+    ''' <summary>
+    ''' A test whether a point lies in rgn (bounds: its bounds). GDI+ under Mono tests a point
+    ''' against a shape on a picture of the shape of at most about 2 million pixels, and beyond
+    ''' that ends the program, so a large region is tested at a smaller scale.
+    ''' </summary>
+    Public Function RegionTest(rgn As Region, bounds As RectangleF) As Func(Of Point, Boolean)
+        Dim s As Double = Math.Min(1, Math.Sqrt(1500000 / Math.Max(1, CDbl(bounds.Width) * bounds.Height)))
+        If s >= 1 Then Return Function(p As Point) rgn.IsVisible(p)
+        Dim small As Region = rgn.Clone()
+        Using m As New Matrix(CSng(s), 0, 0, CSng(s), 0, 0)
+            small.Transform(m)
+        End Using
+        Return Function(p As Point) small.IsVisible(CSng(p.X * s), CSng(p.Y * s))
+    End Function
 
     Private Sub AddFillItem(d As frmDocument, g As Graphics, item As clsLaceItem, group As String, ByRef first As Boolean)
         d.GUID += 1
@@ -956,6 +1007,7 @@ Public Class LacePanel
                 Next
                 If d.Grid.Show AndAlso d.Grid.ShowOnTop Then DrawGrid(g, area)
                 PaintGuidelines(d, g)
+                PaintBackgroundHandles(d, g)
                 d.HighlightItems(g)
             Finally
                 g.Dispose()
@@ -977,6 +1029,12 @@ Public Class LacePanel
         g.RotateTransform(bg.angle)
         g.DrawImage(bg.image, -w / 2, -h / 2, w, h)
         g.Restore(state)
+    End Sub
+
+    ' The background picture's frame and its eight handles, for the background adjust tool.
+    Private Sub PaintBackgroundHandles(d As frmDocument, g As Graphics)
+        Dim bg As clsBackground = d.background
+        If bg Is Nothing OrElse bg.image Is Nothing OrElse Not bg.visible Then Return
         If d.CurrentTool = ToolType.TOOL_BGADJUST Then
             Dim box As Rectangle = bg.GetBGBoundingBox
             Dim saved As Matrix = g.Transform

@@ -449,7 +449,7 @@ Public Class clsLaceItem
                     doc.screen.GDI_FillEllipse(canvas, New Rectangle(DotRectF.Left, DotRectF.Top, DotRectF.Width, DotRectF.Height), UserOuterBrush.Color, RasterOp)
                 End If
 
-            Case LaceItemType.LACEITEM_GIMP
+            Case LaceItemType.LACEITEM_GIMP, LaceItemType.LACEITEM_LASSOO
                 InnerPen.EndCap = Drawing2D.LineCap.Round
                 InnerPen.StartCap = Drawing2D.LineCap.Round
                 If doc.PrintingActive Then

@@ -18,7 +18,8 @@ Partial Public Class frmDocument
 
 #Region "Windows API Functions for Color Cursors"
     ''' <summary>
-    ''' Loads cursors stored as native Win32 resources in this assembly's main module.
+    ''' The twist, paste, rotate and motif cursors. They were native Win32 resources read through
+    ''' user32, which is not to be had here, and their art is missing: a placeholder stands in.
     ''' </summary>
     Private Class ColorCursor
 
@@ -26,35 +27,19 @@ Partial Public Class frmDocument
         End Sub
 
         ''' <summary>
-        ''' Works like TryLoadCursor, but throws Win32Exception instead of returning Nothing when
-        ''' the cursor cannot be loaded.
+        ''' Works like TryLoadCursor, but gives the placeholder instead of Nothing when the cursor
+        ''' cannot be loaded.
         ''' </summary>
         Public Shared Function LoadCursor(ByVal embeddedWin32ResourceID As Integer) As Cursor
             Dim loadedCursor As Cursor = TryLoadCursor(embeddedWin32ResourceID)
-            If loadedCursor Is Nothing Then
-                ' Declare functions record the Win32 error, so LastDllError holds the reason
-                ' LoadCursorA failed.
-                Throw New Win32Exception(Err.LastDllError)
-            End If
+            If loadedCursor Is Nothing Then Return Cursors.Cross
 
             Return loadedCursor
         End Function
 
         Public Shared Function TryLoadCursor(ByVal embeddedWin32ResourceID As Integer) As Cursor
-            ' Module 0 is the assembly's main module. GetHINSTANCE gives its native handle, so the
-            ' cursor must be embedded as a Win32 resource in that module.
-            Dim module_Renamed As System.Reflection.Module = System.Reflection.Assembly.GetExecutingAssembly().GetModules()(0)
-            Dim hInstance As IntPtr = System.Runtime.InteropServices.Marshal.GetHINSTANCE(module_Renamed)
-
-            ' A name made of "#" followed by a number asks LoadCursor for an integer resource ID
-            ' rather than a named resource.
-            Dim hCursor As IntPtr = LoadCursorAPI(hInstance, "#" & embeddedWin32ResourceID)
-
-            If hCursor = IntPtr.Zero Then Return Nothing
-            Return New Cursor(hCursor)
+            Return Nothing
         End Function
-
-        Private Declare Function LoadCursorAPI Lib "user32.dll" Alias "LoadCursorA" (hInstance As IntPtr, lpCursorName As String) As IntPtr
 
     End Class
 #End Region
@@ -474,8 +459,7 @@ Partial Public Class frmDocument
             F.selAngle = CDbl(EditItem.Angle)
         End If
 
-        ' Any result other than No goes on to apply the angle.
-        If F.ShowDialog = DialogResult.No Then
+        If F.ShowDialog <> DialogResult.OK Then
             Exit Sub
         End If
 

@@ -147,6 +147,9 @@ Partial Public Class frmDocument
                 Dim LassooRegion As Region = GetLassooRegion()
                 ' If no region can be built, nothing is filled or selected.
                 If LassooRegion Is Nothing Then Exit Sub
+                ' GDI+ under Mono ends the program when a point is tested against a large region;
+                ' RegionTest tests it at a smaller scale.
+                Dim InLassoo As Func(Of Point, Boolean) = screen.RegionTest(LassooRegion, LassooRegion.GetBounds(g))
                 If CurrentTool = ToolType.TOOL_FREEFILL Then
                     DocumentChanged = True
                     ' FillActive is set only for the duration of the DrawGrid call.
@@ -167,15 +170,15 @@ Partial Public Class frmDocument
                         If item.Type = LaceItemType.LACEITEM_SUPERCURVE Then
                             Inside = True
                             For Each element As ilsPoint In item.Elements
-                                If Not LassooRegion.IsVisible(element.Point) Then Inside = False
+                                If Not InLassoo(element.Point) Then Inside = False
                             Next
                         Else
                             ' Other items need their start point in the lasso. Gimp, curved gimp,
                             ' leaf and any type value above 6 also need their end point.
-                            If LassooRegion.IsVisible(item.StartPt) Then Inside = True
+                            If InLassoo(item.StartPt) Then Inside = True
                             If Inside Then
                                 If item.Type = LaceItemType.LACEITEM_GIMP OrElse item.Type = LaceItemType.LACEITEM_CURVEDGIMP OrElse item.Type = LaceItemType.LACEITEM_LEAF OrElse item.Type > 6 Then
-                                    If LassooRegion.IsVisible(item.EndPt) Then
+                                    If InLassoo(item.EndPt) Then
                                         Inside = True
                                     Else
                                         Inside = False

@@ -45,7 +45,7 @@ Public Class ucRuler
         Dim z As Double = If(Orientation = 0, zero.X + off.X, zero.Y + off.Y)
         Dim length As Integer = If(Orientation = 0, ClientSize.Width, ClientSize.Height)
         Dim depth As Integer = If(Orientation = 0, ClientSize.Height, ClientSize.Width)
-        ' Subdivisions: mm (or halves) of a cm; eighths, quarters or halves of an inch.
+        ' Subdivisions: mm or halves of a cm; sixteenths to halves of an inch, as room allows.
         Dim parts As Integer
         If inch Then
             parts = If(spacing >= 64, 16, If(spacing >= 32, 8, If(spacing >= 16, 4, 2)))
@@ -108,7 +108,8 @@ Public Class ucRuler
         MyBase.OnMouseDown(e)
         Dim d As frmDocument = Doc
         If d Is Nothing OrElse d.screen Is Nothing Then Return
-        If e.Button = MouseButtons.Right Then
+        ' Mono reports every button held, so a right click during the drag comes as Left Or Right.
+        If (e.Button And MouseButtons.Right) = MouseButtons.Right Then
             If dragging Then
                 dragging = False
                 d.DocRightMouseDown(Me, ToCanvas(d, e))
