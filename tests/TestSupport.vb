@@ -98,6 +98,9 @@ Module TestSupport
     End Sub
 
     Public Sub Close(m As frmMain)
+        ' An edit menu left open makes Mono crash when the process ends.
+        m.ctxEdit.Close()
+        Pump()
         For Each f As Form In m.MdiChildren
             CType(f, frmDocument).DocumentChanged = False
         Next
