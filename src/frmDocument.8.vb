@@ -26,7 +26,7 @@ Partial Public Class frmDocument
             screen.Refresh()
         Else
             If CurrentTool = ToolType.TOOL_BGADJUST Then
-                CurrentTool = ToolType.TOOL_ARROW
+                CurrentTool = ToolType.TOOL_POINTER
                 CommandToolSingleSelect.Checked = True
                 SetMenuChecks()
                 System.Windows.Forms.Cursor.Clip = Nothing

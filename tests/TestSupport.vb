@@ -105,5 +105,9 @@ Module TestSupport
             CType(f, frmDocument).DocumentChanged = False
         Next
         m.Dispose()
+        ' Windows left to the finalizer must go while the display is still there: Mono's
+        ' finalizers fail once it has closed, and the run then ends with an error.
+        GC.Collect()
+        GC.WaitForPendingFinalizers()
     End Sub
 End Module
