@@ -1,4 +1,3 @@
-Imports System.IO
 Imports System.Xml.Serialization
 
 ''' <summary>
@@ -122,37 +121,13 @@ Public Class clsGridParams
     ''' empty or unreadable (no message, as for the ruler settings).
     ''' </summary>
     Public Shared Function LoadDefault() As clsGridParams
-        Dim FName As String = AppSettingsFolder & "grid.xml"
-        Try
-            If File.Exists(FName) AndAlso New FileInfo(FName).Length > 0 Then
-                Dim x = New XmlSerializer(GetType(clsGridParams))
-                Dim sr = New StreamReader(FName)
-                Dim l = CType(x.Deserialize(sr), clsGridParams)
-                sr.Close()
-                Return l
-            End If
-        Catch ex As Exception
-        End Try
-        Return New clsGridParams
+        Return If(LoadXml(Of clsGridParams)("grid.xml"), New clsGridParams)
     End Function
 
     ''' <summary>
     ''' grid.xml is overwritten in full. Errors are shown in a message box and give False.
     ''' </summary>
     Public Function SaveAsDefault() As Boolean
-        Dim FName As String = AppSettingsFolder & "grid.xml"
-        Try
-            If Not Directory.Exists(AppSettingsFolder) Then
-                Directory.CreateDirectory(AppSettingsFolder)
-            End If
-            Dim sw = New StreamWriter(FName)
-            Dim x = New XmlSerializer(GetType(clsGridParams))
-            x.Serialize(sw, Me)
-            sw.Close()
-            Return True
-        Catch ex As Exception
-            MsgBox("Error saving grid settings file: " & ex.Message)
-            Return False
-        End Try
+        Return SaveXml(Me, GetType(clsGridParams), "grid.xml", "Error saving grid settings file: ")
     End Function
 End Class

@@ -39,19 +39,7 @@ Public Module modStructures
         ''' empty. A read error shows a message and also gives the built-in ones.
         ''' </summary>
         Public Shared Function LoadDefault() As DrawParams
-            Dim FName As String = AppSettingsFolder & "widths.xml"
-            Try
-                If File.Exists(FName) AndAlso New FileInfo(FName).Length > 0 Then
-                    Dim x = New XmlSerializer(GetType(DrawParams))
-                    Dim sr = New StreamReader(FName)
-                    Dim l = CType(x.Deserialize(sr), DrawParams)
-                    sr.Close()
-                    Return l
-                End If
-            Catch ex As Exception
-                MsgBox(My.Resources.Error_loading_default_widths_file____ & ex.Message)
-            End Try
-            Return New DrawParams
+            Return If(LoadXml(Of DrawParams)("widths.xml", My.Resources.Error_loading_default_widths_file____), New DrawParams)
         End Function
 
         ''' <summary>
@@ -184,18 +172,7 @@ Public Module modStructures
         ''' empty or unreadable.
         ''' </summary>
         Public Shared Function LoadDefault() As DrawColours
-            Dim FName As String = AppSettingsFolder & "colours.xml"
-            Try
-                If File.Exists(FName) AndAlso New FileInfo(FName).Length > 0 Then
-                    Dim x = New XmlSerializer(GetType(DrawColours))
-                    Dim sr = New StreamReader(FName)
-                    Dim l = CType(x.Deserialize(sr), DrawColours)
-                    sr.Close()
-                    Return l
-                End If
-            Catch ex As Exception
-            End Try
-            Return New DrawColours
+            Return If(LoadXml(Of DrawColours)("colours.xml"), New DrawColours)
         End Function
 
         Public Function SaveDefault() As Boolean
@@ -289,20 +266,9 @@ Public Module modStructures
         ''' Nothing too.
         ''' </summary>
         Public Shared Function LoadDefault() As LaceLayers
-            Dim FName As String = AppSettingsFolder & "layers.xml"
-            Try
-                If File.Exists(FName) AndAlso New FileInfo(FName).Length > 0 Then
-                    Dim x = New XmlSerializer(GetType(LaceLayers))
-                    Dim sr = New StreamReader(FName)
-                    Dim l = CType(x.Deserialize(sr), LaceLayers)
-                    sr.Close()
-                    l.FillSlots()
-                    Return l
-                End If
-            Catch ex As Exception
-                MsgBox(My.Resources.Error_loading_default_layers____ & ex.Message)
-            End Try
-            Return Nothing
+            Dim l = LoadXml(Of LaceLayers)("layers.xml", My.Resources.Error_loading_default_layers____)
+            If l IsNot Nothing Then l.FillSlots()
+            Return l
         End Function
 
         Public Function SaveDefault() As Boolean
@@ -314,7 +280,7 @@ Public Module modStructures
     ''' Writes a settings object as XML to AppSettingsFolder, creating the folder when needed.
     ''' Errors are shown with the given message prefix and give False.
     ''' </summary>
-    Private Function SaveXml(o As Object, t As Type, fileName As String, errorPrefix As String) As Boolean
+    Public Function SaveXml(o As Object, t As Type, fileName As String, errorPrefix As String) As Boolean
         Try
             If Not Directory.Exists(AppSettingsFolder) Then
                 Directory.CreateDirectory(AppSettingsFolder)
@@ -328,6 +294,24 @@ Public Module modStructures
             MsgBox(errorPrefix & ex.Message)
             Return False
         End Try
+    End Function
+
+    ''' <summary>
+    ''' Reads a settings object written by SaveXml, or Nothing when the file is absent or empty. A
+    ''' read error shows a message with errorPrefix (none when it is "") and gives Nothing too.
+    ''' </summary>
+    Public Function LoadXml(Of T As Class)(fileName As String, Optional errorPrefix As String = "") As T
+        Dim FName As String = AppSettingsFolder & fileName
+        Try
+            If File.Exists(FName) AndAlso New FileInfo(FName).Length > 0 Then
+                Using sr As New StreamReader(FName)
+                    Return CType(New XmlSerializer(GetType(T)).Deserialize(sr), T)
+                End Using
+            End If
+        Catch ex As Exception
+            If errorPrefix <> "" Then MsgBox(errorPrefix & ex.Message)
+        End Try
+        Return Nothing
     End Function
 
     ''' <summary>
