@@ -8,7 +8,7 @@ export XDG_CONFIG_HOME="$(mktemp -d)" MONO_IOMAP=all
 results="$XDG_CONFIG_HOME/results.xml"
 # Mono can fail while finalizing windows after the last test has run, so the outcome is taken
 # from the results file the runner writes when the tests end.
-xvfb-run -a mono "$runner" tests/bin/Debug/Forms.Tests.dll -parallel none -noappdomain -xml "$results" "$@" || true
+timeout 1800 xvfb-run -a mono "$runner" tests/bin/Debug/Forms.Tests.dll -parallel none -noappdomain -xml "$results" "$@" || true
 summary=$(grep -o '<assembly [^>]*>' "$results" | head -1) || summary=""
 count() { sed -n "s/.* $1=\"\([0-9]*\)\".*/\1/p" <<<"$summary"; }
 passed=$(count passed); failed=$(count failed); errors=$(count errors)

@@ -1,0 +1,216 @@
+Imports System.Net
+Imports System.Reflection
+
+''' <summary>
+''' The update check, the update download and the About box's registration, against a web server
+''' on this machine.
+''' </summary>
+Public Class UpdateTests
+
+    ''' <summary>A web server on 127.0.0.1 giving the files named in Files, 404 for any other.</summary>
+    Private Class LocalServer
+        Public ReadOnly Files As New Dictionary(Of String, Byte())
+        Public ReadOnly Url As String
+        Private ReadOnly listener As New HttpListener
+
+        Public Sub New()
+            Dim probe As New Sockets.TcpListener(IPAddress.Loopback, 0)
+            probe.Start()
+            Url = "http://127.0.0.1:" & CType(probe.LocalEndpoint, IPEndPoint).Port & "/"
+            probe.Stop()
+            listener.Prefixes.Add(Url)
+            listener.Start()
+            Dim t As New System.Threading.Thread(AddressOf Serve) With {.IsBackground = True}
+            t.Start()
+        End Sub
+
+        Private Sub Serve()
+            Try
+                Do
+                    Dim c = listener.GetContext()
+                    Dim body As Byte() = Nothing
+                    SyncLock Files
+                        Files.TryGetValue(c.Request.Url.AbsolutePath.TrimStart("/"c), body)
+                    End SyncLock
+                    If body Is Nothing Then c.Response.StatusCode = 404 : body = New Byte() {}
+                    c.Response.ContentLength64 = body.Length
+                    c.Response.OutputStream.Write(body, 0, body.Length)
+                    c.Response.Close()
+                Loop
+            Catch ex As Exception
+                ' Stopped.
+            End Try
+        End Sub
+
+        Public Sub Put(name As String, text As String)
+            SyncLock Files
+                Files(name) = System.Text.Encoding.UTF8.GetBytes(text)
+            End SyncLock
+        End Sub
+
+        Public Sub [Stop]()
+            If listener.IsListening Then listener.Stop()
+        End Sub
+    End Class
+
+    ' The text of a message box (Mono keeps it in its form's msgbox_text).
+    Private Shared Function MessageText(f As Form) As String
+        Dim fld = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
+        Return If(fld Is Nothing, f.Text, CStr(fld.GetValue(f)))
+    End Function
+
+    ' Runs frmPleaseWait's checks; gives the texts of the message boxes shown (each answered OK)
+    ' and the frmUpdate opened (answered Cancel) as "new version|what's new".
+    Private Shared Function Check(m As frmMain, showuptodate As Boolean, ByRef result As DialogResult) As List(Of String)
+        Dim texts As New List(Of String)
+        Dim w As New frmPleaseWait With {.fmain = m, .showuptodate = showuptodate}
+        Answering(Sub() w.DoChecks(),
+                  Function(f)
+                      If TypeOf f Is frmUpdate Then
+                          texts.Add(Find(Of Control)(f, "lblNewVersion").Text & "|" & Find(Of Control)(f, "txtWhatsNew").Text)
+                          Return DialogResult.Cancel
+                      End If
+                      texts.Add(MessageText(f))
+                      Return DialogResult.OK
+                  End Function)
+        result = w.DialogResult
+        w.Dispose()
+        Return texts
+    End Function
+
+    <Fact>
+    Public Sub UpdateCheckComparesVersionsAndReportsServerErrors()
+        Dim m = StartMain()
+        Dim s As New LocalServer
+        Dim r As DialogResult
+        Try
+            m.gPrefs.UpdateServer = s.Url
+            s.Put("version.txt", "8.0.0.0")
+            s.Put("whatsnew.txt", "Faster drawing")
+            Assert.Equal("Faster drawing", m.readwebfile("whatsnew.txt"))
+            Assert.Equal("ERROR", m.readwebfile("missing.txt"))
+
+            ' The same version: up to date, said only when asked for.
+            Dim texts = Check(m, True, r)
+            Assert.Single(texts)
+            Assert.Contains(Res.You_are_up_to_date___, texts(0))
+            Assert.Equal(DialogResult.Cancel, r)
+            Assert.Empty(Check(m, False, r))
+
+            ' A newer version opens the update dialog with it and what's new; declined gives Cancel.
+            s.Put("version.txt", "8.1.0.0")
+            Assert.Equal({"8.1.0.0|Faster drawing"}, Check(m, False, r))
+            Assert.Equal(DialogResult.Cancel, r)
+
+            ' No version file on the server, then no server.
+            SyncLock s.Files
+                s.Files.Remove("version.txt")
+            End SyncLock
+            texts = Check(m, True, r)
+            Assert.Contains(Res.Error_Connecting_To_The_Update_Server__, texts.Single())
+            s.Stop()
+            Assert.Equal("ERROR", m.readwebfile("whatsnew.txt"))
+            texts = Check(m, True, r)
+            Assert.Contains(Res.No_Internet_connection_detected__, texts.Single())
+            Assert.Equal(DialogResult.Cancel, r)
+        Finally
+            s.Stop()
+            Close(m)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub DownloadDecodesTheUpdateFile()
+        Dim m = StartMain()
+        Dim s As New LocalServer
+        Dim u As New frmUpdate With {.fmain = m, .currentversion = "8.0.0.0", .newversion = "8.1.0.0", .whatsnew = ""}
+        Try
+            m.gPrefs.UpdateServer = s.Url
+            Dim plain = Enumerable.Range(0, 5000).Select(Function(i) CByte(i Mod 251)).ToArray()
+            SyncLock s.Files
+                s.Files("lace8update.dat") = plain.Select(Function(b) b Xor CByte(&HFF)).ToArray()
+            End SyncLock
+            u.Show()
+            Dim texts As New List(Of String)
+            Answering(Sub()
+                          Find(Of Button)(u, "cmdDownload").PerformClick()
+                          Dim until = Now.AddSeconds(20)
+                          Do While texts.Count < 2 AndAlso u.DialogResult <> DialogResult.OK AndAlso Now < until
+                              Pump()
+                              System.Threading.Thread.Sleep(20)
+                          Loop
+                      End Sub,
+                      Function(f)
+                          texts.Add(MessageText(f))
+                          Return DialogResult.OK
+                      End Function)
+            Assert.Equal(plain, File.ReadAllBytes(Globals.AppSettingsFolder & "lace8update.dat"))
+            Assert.Contains(Res.Lace8_update_is_ready_to_install__, texts(0))
+            ' The updater is not beside the test runner: its start fails and is reported.
+            Assert.Contains(Res.There_was_a_problem_updating______, texts(1))
+            Assert.NotEqual(DialogResult.OK, u.DialogResult)
+        Finally
+            s.Stop()
+            u.Dispose()
+            Close(m)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub AboutRegistersANameAndRefusesAnEmptyOne()
+        Dim folder = NewSettingsFolder()
+        Dim a As New frmAbout
+        Dim b As frmAbout = Nothing
+        Try
+            a.Show()
+            Dim texts As New List(Of String)
+            Answering(Sub() Find(Of Button)(a, "cmdOK").PerformClick(),
+                      Function(f)
+                          texts.Add(MessageText(f))
+                          Return DialogResult.OK
+                      End Function)
+            Assert.Contains(Res.Registration_Error, texts.Single())
+            Assert.False(File.Exists(folder & "user.xml"))
+
+            Find(Of TextBox)(a, "txtRegUser").Text = "Ann Lacemaker"
+            Find(Of Button)(a, "cmdOK").PerformClick()
+            Assert.Equal(DialogResult.OK, a.DialogResult)
+            Assert.Equal("Ann Lacemaker", clsLaceUser.LoadDefault().RegisteredUser)
+            Assert.False(clsLaceUser.LoadDefault().Hide)
+
+            ' The next About box shows the name.
+            b = New frmAbout
+            b.Show()
+            Assert.Equal(Res.Registered_To & "Ann Lacemaker", Find(Of Control)(b, "lblRegisteredTo").Text)
+        Finally
+            a.Dispose()
+            b?.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub MainWindowShowsAboutAtStartUnlessHidden()
+        NewSettingsFolder()
+        Dim p = clsGlobalPrefs.LoadDefault()
+        p.CheckUpdatesAutomatically = False
+        p.SaveDefault()
+        Dim m As New frmMain
+        Dim m2 As frmMain = Nothing
+        Try
+            Dim seen As New List(Of Form)
+            Answering(Sub()
+                          m.Show()
+                          Pump()
+                      End Sub,
+                      Function(f)
+                          seen.Add(f)
+                          Return DialogResult.Cancel
+                      End Function)
+            Assert.IsType(Of frmAbout)(seen.Single())
+            Assert.Empty(Answering(Sub() m2 = StartMain()))
+        Finally
+            Close(m)
+            If m2 IsNot Nothing Then Close(m2)
+        End Try
+    End Sub
+End Class
