@@ -85,7 +85,10 @@ Public Class UpdateTests
         Dim r As DialogResult
         Try
             m.gPrefs.UpdateServer = s.Url
-            s.Put("version.txt", "8.0.0.0")
+            ' The version the code compares with (under the test runner, the runner's own).
+            Dim current = Global.Forms.My.MyProject.Application.Info.Version
+            Dim newer As New Version(current.Major, current.Minor + 1, 0, 0)
+            s.Put("version.txt", current.ToString())
             s.Put("whatsnew.txt", "Faster drawing")
             Assert.Equal("Faster drawing", m.readwebfile("whatsnew.txt"))
             Assert.Equal("ERROR", m.readwebfile("missing.txt"))
@@ -98,8 +101,8 @@ Public Class UpdateTests
             Assert.Empty(Check(m, False, r))
 
             ' A newer version opens the update dialog with it and what's new; declined gives Cancel.
-            s.Put("version.txt", "8.1.0.0")
-            Assert.Equal({"8.1.0.0|Faster drawing"}, Check(m, False, r))
+            s.Put("version.txt", newer.ToString())
+            Assert.Equal({newer.ToString() & "|Faster drawing"}, Check(m, False, r))
             Assert.Equal(DialogResult.Cancel, r)
 
             ' No version file on the server, then no server.
