@@ -30,17 +30,7 @@ Public Class DrawingTests
         Using b As New Bitmap(w, h)
             b.Save(file, Imaging.ImageFormat.Png)
         End Using
-        Dim all As New List(Of Control)
-        Dim walk As Action(Of Control) = Sub(c)
-                                             all.Add(c)
-                                             For Each k As Control In c.Controls
-                                                 walk(k)
-                                             Next
-                                         End Sub
-        walk(f)
-        all.OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown AndAlso c.Text = "").Text = file
-        all.OfType(Of Button).First(Function(b) b.Text.Replace("&", "") = "Open").PerformClick()
-        Return DialogResult.OK
+        Return PickFile(f, file)
     End Function
 
     Private Shared Sub Ruler(r As ucRuler, what As String, button As MouseButtons, p As Point)

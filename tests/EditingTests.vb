@@ -4,11 +4,8 @@
 ''' Coordinates are global units: one grid step is 36, one canvas pixel 6 (zoom 100 %).
 ''' </summary>
 Public Class EditingTests
-    ' AddItem gives the item doc.GUID without moving it on; the program moves it on for each item.
     Private Shared Function Add(doc As frmDocument, type As LaceItemType, x1 As Integer, y1 As Integer, x2 As Integer, y2 As Integer) As clsLaceItem
-        Dim itm = AddItem(doc, type, New Point(x1, y1), New Point(x2, y2))
-        doc.GUID += 1
-        Return itm
+        Return AddItem(doc, type, New Point(x1, y1), New Point(x2, y2))
     End Function
 
     Private Shared Function Px(x As Integer, y As Integer) As Point

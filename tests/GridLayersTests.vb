@@ -17,12 +17,6 @@ Public Class GridLayersTests
         End Using
     End Function
 
-    ' The text of a message box (Mono keeps it in its form's msgbox_text).
-    Private Shared Function MessageText(f As Form) As String
-        Dim fld = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-        Return If(fld Is Nothing, f.Text, CStr(fld.GetValue(f)))
-    End Function
-
     ' Runs action and gives the text of each message box it shows, answering each with OK.
     Private Shared Function Messages(action As Action) As List(Of String)
         Dim texts As New List(Of String)

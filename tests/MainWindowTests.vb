@@ -4,13 +4,6 @@
 ''' </summary>
 Public Class MainWindowTests
 
-    ''' <summary>Answers a file dialog (a Form under Mono) by typing path and pressing Open/Save.</summary>
-    Private Shared Function PickFile(f As Form, path As String) As DialogResult
-        f.Controls.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = path
-        CType(f.AcceptButton, Button).PerformClick()
-        Return f.DialogResult
-    End Function
-
     ''' <summary>
     ''' Clicks a button of the open dialog f, answering the message boxes it opens with answer.
     ''' </summary>

@@ -60,12 +60,29 @@ Module TestSupport
         Return CType(f.Controls.Find(name, True)(0), T)
     End Function
 
-    ''' <summary>A new item of the document, added as the program adds one (with undo).</summary>
+    ''' <summary>A new item of the document with the next ID, as the program adds one.</summary>
     Public Function AddItem(doc As frmDocument, type As LaceItemType, startPt As Point, endPt As Point) As clsLaceItem
         Dim itm As New clsLaceItem(doc, doc.GUID, type, startPt, endPt)
         itm.Colour = Color.Black
         doc.Items.Add(itm)
+        doc.GUID += 1
         Return itm
+    End Function
+
+    ''' <summary>
+    ''' The text of a message box (Mono's message box window keeps it in msgbox_text), or the
+    ''' caption of any other window.
+    ''' </summary>
+    Public Function MessageText(f As Form) As String
+        Dim fld = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        Return If(fld Is Nothing, f.Text, CStr(fld.GetValue(f)))
+    End Function
+
+    ''' <summary>Answers a file dialog (a Form under Mono) by typing path and pressing Open/Save.</summary>
+    Public Function PickFile(f As Form, path As String) As DialogResult
+        f.Controls.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = path
+        CType(f.AcceptButton, Button).PerformClick()
+        Return f.DialogResult
     End Function
 
     ''' <summary>A left click on the canvas at p (canvas pixels), as the canvas passes it on.</summary>

@@ -53,12 +53,6 @@ Public Class UpdateTests
         End Sub
     End Class
 
-    ' The text of a message box (Mono keeps it in its form's msgbox_text).
-    Private Shared Function MessageText(f As Form) As String
-        Dim fld = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
-        Return If(fld Is Nothing, f.Text, CStr(fld.GetValue(f)))
-    End Function
-
     ' Runs frmPleaseWait's checks; gives the texts of the message boxes shown (each answered OK)
     ' and the frmUpdate opened (answered Cancel) as "new version|what's new".
     Private Shared Function Check(m As frmMain, showuptodate As Boolean, ByRef result As DialogResult) As List(Of String)
