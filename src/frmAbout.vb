@@ -21,13 +21,7 @@ Public Class frmAbout
     End Sub
 
     Private Sub linkLabel1_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles linkLabel1.LinkClicked
-        ' Without a browser (or xdg-open under Mono) Process.Start throws, which would end the
-        ' program.
-        Try
-            System.Diagnostics.Process.Start("http://www.cyretix.example/content.aspx?page=HOME")
-        Catch ex As Exception
-            MsgBox(ex.Message)
-        End Try
+        System.Diagnostics.Process.Start("http://www.cyretix.example/content.aspx?page=HOME")
     End Sub
 
 
