@@ -368,8 +368,6 @@ Partial Public Class frmDocument
             Dim itm As clsLaceItem
             Dim cont As Boolean
 
-            ' A file that ends early gives the load-error message, as a damaged .lc8 does.
-            Try
             ' Items are read until Read returns False. Everything after them (layers, fonts, grid)
             ' is read in a fixed order that depends on ver.
             Do While True
@@ -721,11 +719,6 @@ Partial Public Class frmDocument
 
             inputStream.Close()
             inputStream = Nothing
-            Catch ex As Exception
-                inputStream.Close()
-                MsgBox(My.Resources.Error_loading___ & filename & " : " & ex.Message)
-                Exit Sub
-            End Try
 
             ' Runs after the stream is closed and works only on the items already in memory.
             If ver < 7 Then

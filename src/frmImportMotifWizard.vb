@@ -139,8 +139,8 @@ Public Class frmImportMotifWizard
                         tmpM.MotifID = Guid.NewGuid.ToString
                         tmpM.MotifName = Path.GetFileNameWithoutExtension(fi.FullName)
                         ' Items are read until a ControlObject item, which ends the list and is
-                        ' never added to the motif, or until the end of a file that lacks one.
-                        ' Selected is cleared so imported items do not arrive selected.
+                        ' never added to the motif. Selected is cleared so imported items do not
+                        ' arrive selected.
                         Do
                             sItem = New clsLaceItem(0)
                             sItem.Read(br, 7)
@@ -148,7 +148,7 @@ Public Class frmImportMotifWizard
                                 sItem.Selected = False
                                 tmpM.MotifItems.Add(sItem)
                             End If
-                        Loop Until sItem.Type = modEnums.LaceItemType.ControlObject OrElse file_stream.Position >= file_stream.Length
+                        Loop Until sItem.Type = modEnums.LaceItemType.ControlObject
                         desiredSection.Motifs.Add(tmpM)
                     End If
                     br.Close()
