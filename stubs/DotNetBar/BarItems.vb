@@ -18,9 +18,7 @@ Namespace DevComponents.DotNetBar
                 Return _command
             End Get
             Set(value As Command)
-                If _command IsNot Nothing Then _command.Detach(Me)
-                _command = value
-                If value IsNot Nothing Then value.Attach(Me)
+                Global.DevComponents.DotNetBar.Command.Rebind(Me, _command, value)
             End Set
         End Property
 
@@ -70,9 +68,7 @@ Namespace DevComponents.DotNetBar
                 Return _command
             End Get
             Set(value As Command)
-                If _command IsNot Nothing Then _command.Detach(Me)
-                _command = value
-                If value IsNot Nothing Then value.Attach(Me)
+                Global.DevComponents.DotNetBar.Command.Rebind(Me, _command, value)
             End Set
         End Property
 
@@ -104,9 +100,7 @@ Namespace DevComponents.DotNetBar
                 Return _command
             End Get
             Set(value As Command)
-                If _command IsNot Nothing Then _command.Detach(Me)
-                _command = value
-                If value IsNot Nothing Then value.Attach(Me)
+                Global.DevComponents.DotNetBar.Command.Rebind(Me, _command, value)
             End Set
         End Property
 
@@ -167,9 +161,7 @@ Namespace DevComponents.DotNetBar
                 Return _command
             End Get
             Set(value As Command)
-                If _command IsNot Nothing Then _command.Detach(Me)
-                _command = value
-                If value IsNot Nothing Then value.Attach(Me)
+                Global.DevComponents.DotNetBar.Command.Rebind(Me, _command, value)
             End Set
         End Property
 
@@ -227,9 +219,7 @@ Namespace DevComponents.DotNetBar
                 Return _command
             End Get
             Set(value As Command)
-                If _command IsNot Nothing Then _command.Detach(Me)
-                _command = value
-                If value IsNot Nothing Then value.Attach(Me)
+                Global.DevComponents.DotNetBar.Command.Rebind(Me, _command, value)
             End Set
         End Property
 

@@ -84,6 +84,13 @@ Namespace DevComponents.DotNetBar
                     End Sub)
         End Sub
 
+        ''' <summary>An item's Command setter: moves the item from its old command to the new one.</summary>
+        Friend Shared Sub Rebind(item As ToolStripItem, ByRef current As Command, value As Command)
+            If current IsNot Nothing Then current.Detach(item)
+            current = value
+            If value IsNot Nothing Then value.Attach(item)
+        End Sub
+
         Friend Sub Detach(item As ToolStripItem)
             _items.Remove(item)
             Dim button = TryCast(item, ToolStripButton)
