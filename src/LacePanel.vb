@@ -532,13 +532,7 @@ Public Class LacePanel
         Dim first As Boolean = True
         For Each leg As Point() In legs
             If leg(0) <> leg(1) Then
-                Dim item As New clsLaceItem(d, d.GUID, LaceItemType.LACEITEM_GIMP, leg(0), leg(1))
-                d.GUID += 1
-                item.GroupID = group
-                d.Items.Add(item)
-                d.SaveUndo(item, UndoType.UNDO_ADD, first)
-                first = False
-                item.DrawItem(d, g, RasterOps.R2_COPYPEN)
+                AddFillItem(d, g, New clsLaceItem(d, d.GUID, LaceItemType.LACEITEM_GIMP, leg(0), leg(1)), group, first)
             End If
         Next
     End Sub
@@ -886,6 +880,7 @@ Public Class LacePanel
         Return Function(p As Point) small.IsVisible(CSng(p.X * s), CSng(p.Y * s))
     End Function
 
+    ' Adds an item made by the fill or spider tools to group, with its undo step, and draws it.
     Private Sub AddFillItem(d As frmDocument, g As Graphics, item As clsLaceItem, group As String, ByRef first As Boolean)
         d.GUID += 1
         item.GroupID = group
