@@ -981,6 +981,9 @@ Public Class LacePanel
     ''' </summary>
     Private Sub PaintPicture(d As frmDocument)
         paintingPicture = True
+        ' Drawing a smooth curve uses AddCurve as scratch space, so the points being entered are
+        ' put back afterwards.
+        Dim entered As Point() = CType(d.AddCurve.Clone, Point())
         Try
             Dim g As Graphics = Graphics.FromImage(picture)
             Try
@@ -1010,6 +1013,7 @@ Public Class LacePanel
             pictureValid = True
             pictureItems = d.Items.Count
         Finally
+            entered.CopyTo(d.AddCurve, 0)
             paintingPicture = False
         End Try
     End Sub

@@ -324,6 +324,29 @@ Public Class DrawingTests
     End Sub
 
     <Fact>
+    Public Sub RepaintsBetweenClicksLeaveTheEnteredPointsWithASmoothCurveInTheDesign()
+        Dim m = StartMain()
+        Try
+            Dim doc = ActiveDoc(m)
+            m.cmdToolSmoothCurve.PerformClick()
+            Stroke(doc, New Point(12, 60), New Point(24, 60), New Point(36, 60), New Point(48, 60))
+            ' Drawing that curve uses the buffer that holds the points being entered.
+            m.cmdToolTrailArtist.PerformClick()
+            For Each p In {New Point(12, 12), New Point(48, 12)}
+                MoveTo(doc, p)
+                ClickAt(doc, p)
+                doc.screen.Refresh()
+            Next
+            MoveTo(doc, New Point(48, 48))
+            RightClickAt(doc, New Point(48, 48))
+            Assert.Equal({New Point(92, 72), New Point(268, 72), New Point(288, 92), New Point(288, 268)},
+                         OfType(doc, LaceItemType.LACEITEM_GIMP).SelectMany(Function(g) {g.StartPt, g.EndPt}))
+        Finally
+            Close(m)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub TextAndPictureClicksAskThenPlaceTheirItem()
         Dim m = StartMain()
         Try
