@@ -250,7 +250,8 @@ Partial Public Class frmDocument
                                    ByVal ShowPagePosition As Boolean, ByVal DrawCorner As Boolean,
                                    ByVal UseFixedSizeDots As Boolean, ByVal FixedDotSize As Single, ByVal ScaleName As String) As Doc
         Dim pdf As New Doc
-        Dim Extent As RectangleF = ExportExtent(ExportItems)
+        ' A fixed-size dot is drawn FixedDotSize mm across (DrawPdfDot), whatever the scale.
+        Dim Extent As RectangleF = ExportExtent(ExportItems, If(UseFixedSizeDots, FixedDotSize / 2 * PointsPerMM / PDFScaleFactor, 0))
         Dim DesignWidth As Single = ScalePDFValue(Extent.Width)
         Dim DesignHeight As Single = ScalePDFValue(Extent.Height)
         Dim margin As Single
@@ -348,10 +349,10 @@ Partial Public Class frmDocument
 
     ''' <summary>
     ''' The box round the items, in design units: their points, the control points of curves, fans
-    ''' and leaves, and room for dots, tallies, arrow heads, pen widths and text. PDFScaleFactor
-    ''' must be set.
+    ''' and leaves, and room for dots (FixedDotRadius, when above 0, for fixed-size dots), tallies,
+    ''' arrow heads, pen widths and text. PDFScaleFactor must be set.
     ''' </summary>
-    Private Function ExportExtent(ByVal ExportItems As List(Of clsLaceItem)) As RectangleF
+    Private Function ExportExtent(ByVal ExportItems As List(Of clsLaceItem), Optional ByVal FixedDotRadius As Single = 0) As RectangleF
         Dim mf As frmMain = TryCast(ParentForm, frmMain)
         Dim minX As Single = Single.MaxValue, minY As Single = Single.MaxValue
         Dim maxX As Single = Single.MinValue, maxY As Single = Single.MinValue
@@ -371,7 +372,7 @@ Partial Public Class frmDocument
                         Next
                     Case LaceItemType.LACEITEM_DOT
                         pts.Add(Item.StartPt)
-                        pad = 7 * (1 + (mf.gPrefs.PrintDotSize - 1) / 4)
+                        pad = If(FixedDotRadius > 0, FixedDotRadius, 7 * (1 + (mf.gPrefs.PrintDotSize - 1) / 4))
                     Case LaceItemType.LACEITEM_TALLY, LaceItemType.LACEITEM_ROSEGROUND
                         pts.Add(Item.StartPt)
                         pad = CSng(9 * (1 + (Item.Size - 1) / 2) * Math.Sqrt(2))

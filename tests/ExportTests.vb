@@ -116,6 +116,46 @@ Public Class ExportTests
     End Sub
 
     <Fact>
+    Public Sub FixedSizeDotsStayWholeOnAnExactSizePage()
+        Dim m = StartMain()
+        Try
+            TwoDots(ActiveDoc(m))
+            Dim file = Globals.AppSettingsFolder & "dots.pdf"
+            Dim texts As New List(Of String)
+            Export(m.cmdExportPDF, file,
+                Sub(f)
+                    Dim pdf = TryCast(f, frmExportToPDF)
+                    If pdf IsNot Nothing Then
+                        pdf.rbChooseByGrid.Checked = True
+                        pdf.rbUseExactSize.Checked = True
+                        pdf.chkFixed.Checked = True
+                        pdf.cmboFixedSize.SelectedIndex = 17 ' 2.0 mm, larger than a dot scaled to the grid
+                    End If
+                    ByGrid(f, 3)
+                End Sub, texts)
+            Assert.Equal({Res.Export_complete__}, texts)
+            ' At 300 dpi a whole dot 2 mm across is 23.6 pixels wide and high.
+            Dim png = file & ".png"
+            Run("gs", "-q -dBATCH -dNOPAUSE -dSAFER -sDEVICE=pnggray -r300 -sOutputFile=""" & png & """ """ & file & """")
+            Dim dark As New List(Of Point)
+            Using bmp As New Bitmap(png)
+                For x As Integer = 0 To bmp.Width - 1
+                    For y As Integer = 0 To bmp.Height - 1
+                        If bmp.GetPixel(x, y).GetBrightness() < 0.5 Then dark.Add(New Point(x, y))
+                    Next
+                Next
+            End Using
+            Dim mid = (dark.Min(Function(p) p.X) + dark.Max(Function(p) p.X)) / 2
+            For Each dot In {dark.Where(Function(p) p.X < mid).ToList(), dark.Where(Function(p) p.X >= mid).ToList()}
+                Assert.InRange(dot.Max(Function(p) p.X) - dot.Min(Function(p) p.X) + 1, 22, 25)
+                Assert.InRange(dot.Max(Function(p) p.Y) - dot.Min(Function(p) p.Y) + 1, 22, 25)
+            Next
+        Finally
+            Close(m)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub EpsAtTheChosenThread()
         Dim m = StartMain()
         Try
