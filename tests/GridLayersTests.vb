@@ -235,6 +235,48 @@ Public Class GridLayersTests
         End Try
     End Sub
 
+    ' Whether the image shows the colour somewhere.
+    Private Shared Function Shows(img As Image, colour As Color) As Boolean
+        Using b As New Bitmap(img)
+            Return Enumerable.Range(0, b.Width).Any(Function(x) Enumerable.Range(0, b.Height).Any(Function(y) b.GetPixel(x, y).ToArgb() = colour.ToArgb()))
+        End Using
+    End Function
+
+    <Fact>
+    Public Sub LayersDialogShowsEachLayersColour()
+        Dim m = StartMain()
+        Try
+            Dim colour = Color.FromArgb(12, 200, 99)
+            ActiveDoc(m).Layers.Colour(2) = colour
+            Dim shown As Boolean
+            Answering(Sub() m.cmdLayers.PerformClick(),
+                      Function(f)
+                          Dim button = Find(Of Control)(f, "col3")
+                          Using b As New Bitmap(button.Width, button.Height)
+                              button.DrawToBitmap(b, New Rectangle(0, 0, b.Width, b.Height))
+                              shown = Shows(b, colour)
+                          End Using
+                          Return DialogResult.Cancel
+                      End Function)
+            Assert.True(shown)
+        Finally
+            Close(m)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub RibbonLayerColourFollowsTheCurrentLayer()
+        Dim m = StartMain()
+        Try
+            Dim colour = Color.FromArgb(12, 200, 99)
+            ActiveDoc(m).Layers.Colour(3) = colour
+            m.comboCurrentLayer.SelectedIndex = 3
+            Assert.True(Shows(m.colpickLayerColour.Image, colour))
+        Finally
+            Close(m)
+        End Try
+    End Sub
+
     <Fact>
     Public Sub LockedAndHiddenLayersAreLeftOutOfSelectAll()
         Dim m = StartMain()

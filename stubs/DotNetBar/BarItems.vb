@@ -232,14 +232,23 @@ Namespace DevComponents.DotNetBar
 
     ''' <summary>
     ''' A colour button. A click opens a colour dialog; a colour chosen there becomes SelectedColor,
-    ''' is painted into the image, and runs the command. Setting SelectedColor in code runs nothing.
+    ''' is painted into the image, and runs the command. Setting SelectedColor in code paints it and runs nothing.
     ''' </summary>
     Public Class ColorPickerDropDown
         Inherits ButtonItem
 
         Private _baseImage As Image
+        Private _selectedColor As Color = Color.Black
 
-        Public Property SelectedColor As Color = Color.Black
+        Public Property SelectedColor As Color
+            Get
+                Return _selectedColor
+            End Get
+            Set(value As Color)
+                _selectedColor = value
+                UpdateSelectedColorImage()
+            End Set
+        End Property
 
         ''' <summary>The image as set; UpdateSelectedColorImage shows it with a colour strip.</summary>
         Public Overrides Property Image As Image
@@ -252,10 +261,10 @@ Namespace DevComponents.DotNetBar
             End Set
         End Property
 
-        ''' <summary>Paints SelectedColor into the image: a strip along its bottom, or the whole image if there is none.</summary>
+        ''' <summary>Paints SelectedColor into the image: a strip along its bottom, or a 16 x 16 swatch if there is none or it is too small for a strip.</summary>
         Public Sub UpdateSelectedColorImage()
             Dim area As Rectangle
-            If _baseImage Is Nothing Then
+            If _baseImage Is Nothing OrElse _baseImage.Height < 4 Then
                 area = New Rectangle(0, 0, 16, 16)
             Else
                 area = New Rectangle(0, _baseImage.Height - _baseImage.Height \ 4, _baseImage.Width, _baseImage.Height \ 4)
@@ -271,7 +280,6 @@ Namespace DevComponents.DotNetBar
                 If dialog.ShowDialog() <> DialogResult.OK Then Return
                 SelectedColor = dialog.Color
             End Using
-            UpdateSelectedColorImage()
             MyBase.OnClick(e)
         End Sub
 

@@ -5,12 +5,12 @@ Namespace DevComponents.DotNetBar
     Friend Module ColorSwatch
 
         ''' <summary>
-        ''' Returns a new image: a copy of baseImage (or a blank one big enough for area) with area
-        ''' filled in the given colour and outlined.
+        ''' Returns a new image: a copy of baseImage (or a blank one), made big enough for area, with
+        ''' area filled in the given colour and outlined.
         ''' </summary>
         Function Paint(baseImage As Image, area As Rectangle, color As Color) As Image
-            Dim width = If(baseImage Is Nothing, area.Right + area.X, baseImage.Width)
-            Dim height = If(baseImage Is Nothing, area.Bottom + area.Y, baseImage.Height)
+            Dim width = Math.Max(If(baseImage Is Nothing, 0, baseImage.Width), area.Right + area.X)
+            Dim height = Math.Max(If(baseImage Is Nothing, 0, baseImage.Height), area.Bottom + area.Y)
             Dim result As New Bitmap(Math.Max(width, 1), Math.Max(height, 1))
             Using g = Graphics.FromImage(result)
                 If baseImage IsNot Nothing Then g.DrawImage(baseImage, 0, 0, baseImage.Width, baseImage.Height)
