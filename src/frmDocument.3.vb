@@ -482,6 +482,7 @@ Partial Public Class frmDocument
         ' Only the first SaveUndo of the whole rotation passes True. Every later delete and add
         ' passes False.
         Dim TopUndo As Boolean = True
+        Dim undoBefore As New List(Of clsLaceItem)(UndoItems)
         Dim GroupIdLookup As New Dictionary(Of String, String)
         For Each itm In Items
             ' Text, shape and picture items are never rotated. The same filter is repeated below
@@ -567,12 +568,14 @@ Partial Public Class frmDocument
                     End If
                 End If
                 ' One copy off the grid stops the whole rotation before anything is removed from
-                ' or added to Items.
+                ' or added to Items; the originals' marks and undo records are taken back.
                 If ItemValid(tmpItem) Then
                     nitems.Add(tmpItem)
                 Else
                     MessageBoxEx.Show(My.Resources.Rotated_item_or_items_would_be_off_the_grid___, My.Resources.Rotate__, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                     tmpItem = Nothing
+                    Items.ForEach(Sub(i) i.DeleteIt = False)
+                    UndoItems = undoBefore
                     screen.Refresh()
                     Exit Sub
                 End If

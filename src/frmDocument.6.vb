@@ -213,6 +213,7 @@ Partial Public Class frmDocument
         Dim fRot As New frmRotate
         If fRot.ShowDialog = Windows.Forms.DialogResult.Cancel Then Exit Sub
         Dim FirstTime As Boolean = True
+        Dim undoBefore As New List(Of clsLaceItem)(UndoItems)
         Dim Angle As Double = fRot.selAngle
         ' Degrees to radians, for example 90 becomes π/2.
         Angle = Angle * 2 * Math.PI / 360
@@ -315,8 +316,11 @@ Partial Public Class frmDocument
                                 'item lost/damaged
                                 DevComponents.DotNetBar.MessageBoxEx.Show(My.Resources.Rotated_item_or_items_would_be_off_the_grid___, My.Resources.Rotate__, Windows.Forms.MessageBoxButtons.OK, Windows.Forms.MessageBoxIcon.Warning)
                                 ' The first invalid copy stops the whole rotation. Earlier copies
-                                ' are discarded, and no item is added to or removed from Items.
+                                ' are discarded, and no item is added to or removed from Items:
+                                ' the originals' marks and undo records are taken back.
                                 c = Nothing
+                                Items.ForEach(Sub(i) i.DeleteIt = False)
+                                UndoItems = undoBefore
                                 screen.Refresh()
                                 Exit Sub
                             End If

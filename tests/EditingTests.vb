@@ -352,6 +352,10 @@ Public Class EditingTests
             Assert.Contains(Res.Rotate__, seen)
             Assert.Equal({turned}, doc.Items)
             Assert.Equal(New Point(0, 36), turned.StartPt)
+            ' Nor is anything left marked or recorded: an undo takes back the first rotation.
+            Assert.False(turned.DeleteIt)
+            m.cmdUndo.PerformClick()
+            Assert.Equal(New Point(360, 360), doc.Items.Single().StartPt)
         Finally
             Close(m)
         End Try
@@ -371,6 +375,12 @@ Public Class EditingTests
             Assert.Equal(New Point(360, 432), doc.Items(1).StartPt)
             RightClickAt(doc, Px(360, 360))
             Assert.False(doc.turning)
+            ' The copy, turned off the grid about (72, 72), stays unmarked, with no undo record.
+            Answering(Sub() m.cmdRotateRoundPoint.PerformClick(), OK(Sub(f) Find(Of CheckBox)(f, "chkLeaveOriginal").Checked = False))
+            Dim undos = doc.UndoItems.Count
+            Assert.Contains(Res.Rotate__, Answering(Sub() ClickAt(doc, Px(72, 72))))
+            Assert.False(doc.Items(1).DeleteIt)
+            Assert.Equal(undos, doc.UndoItems.Count)
         Finally
             Close(m)
         End Try
