@@ -116,14 +116,19 @@ Public Class UpdateTests
         End Try
     End Sub
 
+    ' Set for the run of DownloadDecodesTheUpdateFile in a copy of the output folder.
+    Private Const InCopy As String = "LACE8_TEST_IN_COPY"
+
     <Fact>
     Public Sub DownloadDecodesTheUpdateFile()
+        ' In the copy the updater is beside the runner, and the download is a program: the updater.
+        Dim updater = If(Environment.GetEnvironmentVariable(InCopy) Is Nothing, Nothing, Path.Combine(Application.StartupPath, "Lace8Updater.exe"))
         Dim m = StartMain()
         Dim s As New LocalServer
         Dim u As New frmUpdate With {.fmain = m, .currentversion = "8.0.0.0", .newversion = "8.1.0.0", .whatsnew = ""}
         Try
             m.gPrefs.UpdateServer = s.Url
-            Dim plain = Enumerable.Range(0, 5000).Select(Function(i) CByte(i Mod 251)).ToArray()
+            Dim plain = If(updater Is Nothing, Enumerable.Range(0, 5000).Select(Function(i) CByte(i Mod 251)).ToArray(), File.ReadAllBytes(updater))
             SyncLock s.Files
                 s.Files("lace8update.dat") = plain.Select(Function(b) b Xor CByte(&HFF)).ToArray()
             End SyncLock
@@ -143,6 +148,10 @@ Public Class UpdateTests
                       End Function)
             Assert.Equal(plain, File.ReadAllBytes(Globals.AppSettingsFolder & "lace8update.dat"))
             Assert.Contains(Res.Lace8_update_is_ready_to_install__, texts(0))
+            If updater IsNot Nothing Then
+                Assert.Equal(DialogResult.OK, u.DialogResult)
+                Return
+            End If
             ' The updater is not beside the test runner: its start fails and is reported.
             Assert.Contains(Res.There_was_a_problem_updating______, texts(1))
             Assert.NotEqual(DialogResult.OK, u.DialogResult)
@@ -151,6 +160,33 @@ Public Class UpdateTests
             u.Dispose()
             Close(m)
         End Try
+    End Sub
+
+    <Fact>
+    Public Sub InstallReplacesTheProgramsFileAndStartsItAgain()
+        If Environment.GetEnvironmentVariable(InCopy) IsNot Nothing Then Return
+        ' frmUpdate hands the updater the lace8.exe beside the running program, so the download
+        ' test runs again in a copy of the output folder, by a copy of the test runner.
+        Dim copy = NewSettingsFolder() & "app"
+        Directory.CreateDirectory(copy)
+        Dim program = GetType(frmMain).Assembly.Location
+        Dim output = Path.GetDirectoryName(program)
+        For Each f In Directory.GetFiles(Application.StartupPath).Concat(Directory.GetFiles(output))
+            File.Copy(f, Path.Combine(copy, Path.GetFileName(f)), True)
+        Next
+        Dim psi As New ProcessStartInfo("sh", String.Format("-c ""mono {0}/xunit.console.exe {0}/Forms.Tests.dll -noappdomain -method {1}.DownloadDecodesTheUpdateFile 2>&1""", copy, GetType(UpdateTests).FullName)) With {.UseShellExecute = False, .RedirectStandardOutput = True}
+        psi.EnvironmentVariables(InCopy) = "1"
+        Dim said As String
+        Using p = Process.Start(psi)
+            said = p.StandardOutput.ReadToEnd() ' until the updater and the program it starts have ended
+            p.WaitForExit()
+        End Using
+        Assert.Contains("Total: 1, Errors: 0, Failed: 0", said)
+        ' The program's own file in the copy is now the download.
+        Assert.Equal(File.ReadAllBytes(Path.Combine(copy, "Lace8Updater.exe")), File.ReadAllBytes(Path.Combine(copy, Path.GetFileName(program))))
+        Assert.Contains("lace8.exe updated", said)
+        ' The new lace8.exe, here the updater, was started: without arguments it says what it needs.
+        Assert.Contains("Lace8Updater: needs", said)
     End Sub
 
     <Fact>
