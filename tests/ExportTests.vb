@@ -55,6 +55,13 @@ Public Class ExportTests
 
     ''' <summary>The distance, in pixels, between the centres of the two dark blobs of an image.</summary>
     Private Shared Function DotDistance(image As String) As Double
+        Dim blobs = TwoBlobs(image)
+        Dim a = blobs(0), b = blobs(1)
+        Return Math.Sqrt((b.Average(Function(p) p.X) - a.Average(Function(p) p.X)) ^ 2 + (b.Average(Function(p) p.Y) - a.Average(Function(p) p.Y)) ^ 2)
+    End Function
+
+    ''' <summary>The dark pixels of an image, as two blobs: left and right of their middle.</summary>
+    Private Shared Function TwoBlobs(image As String) As List(Of Point)()
         Dim pts As New List(Of Point)
         Using bmp As New Bitmap(image)
             For x As Integer = 0 To bmp.Width - 1
@@ -64,9 +71,7 @@ Public Class ExportTests
             Next
         End Using
         Dim mid = (pts.Min(Function(p) p.X) + pts.Max(Function(p) p.X)) / 2
-        Dim a = pts.Where(Function(p) p.X < mid).ToList()
-        Dim b = pts.Where(Function(p) p.X >= mid).ToList()
-        Return Math.Sqrt((b.Average(Function(p) p.X) - a.Average(Function(p) p.X)) ^ 2 + (b.Average(Function(p) p.Y) - a.Average(Function(p) p.Y)) ^ 2)
+        Return {pts.Where(Function(p) p.X < mid).ToList(), pts.Where(Function(p) p.X >= mid).ToList()}
     End Function
 
     Private Shared Function Run(tool As String, args As String) As String
@@ -79,10 +84,10 @@ Public Class ExportTests
         End Using
     End Function
 
-    ''' <summary>Ghostscript's picture of a PDF or EPS at 72 dpi, one pixel a point.</summary>
-    Private Shared Function Render(file As String, eps As Boolean) As String
+    ''' <summary>Ghostscript's picture of a PDF or EPS, at 72 dpi (one pixel a point) unless dpi is given.</summary>
+    Private Shared Function Render(file As String, eps As Boolean, Optional dpi As Integer = 72) As String
         Dim png = file & ".png"
-        Run("gs", "-q -dBATCH -dNOPAUSE -dSAFER" & If(eps, " -dEPSCrop", "") & " -sDEVICE=pnggray -r72 -sOutputFile=""" & png & """ """ & file & """")
+        Run("gs", "-q -dBATCH -dNOPAUSE -dSAFER" & If(eps, " -dEPSCrop", "") & " -sDEVICE=pnggray -r" & dpi & " -sOutputFile=""" & png & """ """ & file & """")
         Return png
     End Function
 
@@ -135,18 +140,7 @@ Public Class ExportTests
                 End Sub, texts)
             Assert.Equal({Res.Export_complete__}, texts)
             ' At 300 dpi a whole dot 2 mm across is 23.6 pixels wide and high.
-            Dim png = file & ".png"
-            Run("gs", "-q -dBATCH -dNOPAUSE -dSAFER -sDEVICE=pnggray -r300 -sOutputFile=""" & png & """ """ & file & """")
-            Dim dark As New List(Of Point)
-            Using bmp As New Bitmap(png)
-                For x As Integer = 0 To bmp.Width - 1
-                    For y As Integer = 0 To bmp.Height - 1
-                        If bmp.GetPixel(x, y).GetBrightness() < 0.5 Then dark.Add(New Point(x, y))
-                    Next
-                Next
-            End Using
-            Dim mid = (dark.Min(Function(p) p.X) + dark.Max(Function(p) p.X)) / 2
-            For Each dot In {dark.Where(Function(p) p.X < mid).ToList(), dark.Where(Function(p) p.X >= mid).ToList()}
+            For Each dot In TwoBlobs(Render(file, False, 300))
                 Assert.InRange(dot.Max(Function(p) p.X) - dot.Min(Function(p) p.X) + 1, 22, 25)
                 Assert.InRange(dot.Max(Function(p) p.Y) - dot.Min(Function(p) p.Y) + 1, 22, 25)
             Next
