@@ -45,10 +45,10 @@ Public Class MotifCollection
                     Dim fi = New FileInfo(FName)
                     If fi.Length > 0 Then
                         Dim x = New XmlSerializer(GetType(MotifCollection))
-                        Dim sr = New StreamReader(FName)
-                        Dim l = CType(x.Deserialize(sr), MotifCollection)
-                        sr.Close()
-                        Return l
+                        Using sr = New StreamReader(FName)
+                            Dim l = CType(x.Deserialize(sr), MotifCollection)
+                            Return l
+                        End Using
                     End If
                 End If
             Catch ex As Exception
@@ -62,10 +62,10 @@ Public Class MotifCollection
         Dim FName As String = AppSettingsFolder & "motifs.xml"
         If FileName <> "" Then FName = FileName
         Try
-            Dim sw = New StreamWriter(FName)
-            Dim x = New XmlSerializer(GetType(MotifCollection))
-            x.Serialize(sw, Me)
-            sw.Close()
+            Using sw = New StreamWriter(FName)
+                Dim x = New XmlSerializer(GetType(MotifCollection))
+                x.Serialize(sw, Me)
+            End Using
         Catch ex As Exception
             MsgBox("Error saving motifs:" & ex.Message)
         End Try
