@@ -94,10 +94,11 @@ Public Class clsGlobalPrefs
                     ' return of defaults.
                     If fi.Length > 0 Then
                         Dim x = New XmlSerializer(GetType(clsGlobalPrefs))
-                        Dim sr = New StreamReader(FName)
-                        Dim l = CType(x.Deserialize(sr), clsGlobalPrefs)
-                        sr.Close()
-                        Return l
+                        Using sr = New StreamReader(FName)
+                            Dim l = CType(x.Deserialize(sr), clsGlobalPrefs)
+                            sr.Close()
+                            Return l
+                        End Using
                     End If
                 Else
                     Return New clsGlobalPrefs
@@ -124,8 +125,10 @@ Public Class clsGlobalPrefs
             Dim x = New XmlSerializer(GetType(clsGlobalPrefs))
             x.Serialize(sw, Me)
             sw.Close()
+            Return True
         Catch ex As Exception
             MsgBox("Error saving preferences file:" & ex.Message)
+            Return False
         End Try
     End Function
 
@@ -166,8 +169,10 @@ Public Class clsRulerPrefs
             Dim x = New XmlSerializer(GetType(clsRulerPrefs))
             x.Serialize(sw, Me)
             sw.Close()
+            Return True
         Catch ex As Exception
             MsgBox("Error saving ruler preferences file: " & ex.Message)
+            Return False
         End Try
     End Function
 
@@ -183,10 +188,11 @@ Public Class clsRulerPrefs
                     Dim fi = New FileInfo(FName)
                     If fi.Length > 0 Then
                         Dim x = New XmlSerializer(GetType(clsRulerPrefs))
-                        Dim sr = New StreamReader(FName)
-                        Dim l = CType(x.Deserialize(sr), clsRulerPrefs)
-                        sr.Close()
-                        Return l
+                        Using sr = New StreamReader(FName)
+                            Dim l = CType(x.Deserialize(sr), clsRulerPrefs)
+                            sr.Close()
+                            Return l
+                        End Using
                     End If
                 Else
                     Return New clsRulerPrefs
