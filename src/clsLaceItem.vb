@@ -389,6 +389,7 @@ Public Class clsLaceItem
                 bDrawSelectionBox = True
                 If doc.PrintingActive AndAlso Not doc.PrintItems.PrintInColour Then
                     OuterColour = Color.Black
+                    OldColour = Color.Black
                 Else
                     OuterColour = DrawingItem.Colour
                 End If
@@ -595,9 +596,9 @@ Public Class clsLaceItem
                                 canvas.DrawString(DrawingItem.Text, fnt, UserOuterBrush, tp, align)
 
                             Case 2                          ' Right
-                                ' The right-aligned anchor is StartPt plus the measured size, so
+                                ' The right-aligned anchor is the text box's top-left plus the measured size, so
                                 ' the text's bottom-right corner sits there.
-                                Dim tp As Point = New Point(DrawingItem.StartPt)
+                                Dim tp As Point = New Point(rTextRect.Left, rTextRect.Top)
                                 tp.Offset(rTextRect.Width, rTextRect.Height)
                                 align.Alignment = StringAlignment.Far
                                 align.LineAlignment = StringAlignment.Far
@@ -605,6 +606,8 @@ Public Class clsLaceItem
 
                         End Select
                     End If
+                    fnt.Dispose()
+                    align.Dispose()
                 Catch ex As Exception
                     MsgBox("Exception drawing text: " & ex.Message)
                 End Try
@@ -631,7 +634,7 @@ Public Class clsLaceItem
                 GridPen.DashStyle = Drawing2D.DashStyle.Dash
 
                 If doc.PrintingActive Then
-                    canvas.DrawLine(InnerPen, DrawingItem.StartPt, DrawingItem.EndPt)
+                    canvas.DrawLine(GridPen, DrawingItem.StartPt, DrawingItem.EndPt)
                 Else
                     doc.screen.GDI_DrawLine(canvas, GridPen, DrawingItem.StartPt, DrawingItem.EndPt, LacePanel.RasterOps.R2_COPYPEN, LacePanel.PenStyles.PS_SOLID)
                 End If
@@ -776,6 +779,12 @@ Public Class clsLaceItem
                 End If
         End Select
 
+
+        UserOuterPen.Dispose()
+        InnerPen.Dispose()
+        UserOuterBrush.Dispose()
+        UserInnerBrush.Dispose()
+        If DrawingItem.Picture IsNot Nothing Then DrawingItem.Picture.Dispose()
 
         doc.ScaleFactor = sf
 
@@ -1031,6 +1040,8 @@ Public Class clsLaceItem
                 ' This is recomputed on every draw because twist positions index directly into
                 ' Curve100Points.
                 CalculateCurve100Points(doc)
+                Dim CurvePts As clsLaceItem = Me
+                If doc.PrintingActive Then CurvePts = item : item.CalculateCurve100Points(doc)
 
                 For Each localtwist In item.Twists
                     '
@@ -1040,11 +1051,11 @@ Public Class clsLaceItem
 
                     ' Curve100Points is in document units and has to be converted. Because
                     ' position + 1 is read, position must be no more than 98.
-                    Dim pt1 = New Point(Curve100Points(localtwist.position))
+                    Dim pt1 = New Point(CurvePts.Curve100Points(localtwist.position))
                     doc.screen.ToScreen(doc, pt1, False)
                     cx1 = pt1.X
                     cy1 = pt1.Y
-                    Dim pt2 = New Point(Curve100Points(localtwist.position + 1))
+                    Dim pt2 = New Point(CurvePts.Curve100Points(localtwist.position + 1))
                     doc.screen.ToScreen(doc, pt2, False)
                     cx2 = pt2.X
                     cy2 = pt2.Y
@@ -1161,6 +1172,8 @@ Public Class clsLaceItem
             sz = canvas.MeasureString(TestText, fnt, 10000, align)
         End If
 
+        fnt.Dispose()
+        align.Dispose()
         Dim rTextRect = New Rectangle(AnItem.StartPt.X, AnItem.StartPt.Y, sz.Width, sz.Height)
         Return New TRect(rTextRect)
 
