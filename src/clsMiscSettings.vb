@@ -18,6 +18,7 @@ Public Class clsMiscSettings
             Dim xmlSer As New System.Xml.Serialization.XmlSerializer(GetType(clsMiscSettings))
             xmlSer.Serialize(sw, Me)
             sw.Close()
+            Return True
         Catch ex As Exception
             MsgBox("Error saving misc settings file: " & ex.Message)
         End Try
@@ -33,10 +34,11 @@ Public Class clsMiscSettings
                 ' A zero-length file is skipped and falls through to default settings.
                 If fi.Length > 0 Then
                     Dim xmlSer As New System.Xml.Serialization.XmlSerializer(GetType(clsMiscSettings))
-                    Dim sReader As New StreamReader(sFile)
-                    Dim obj As clsMiscSettings = CType(xmlSer.Deserialize(sReader), clsMiscSettings)
-                    sReader.Close()
-                    Return obj
+                    Using sReader As New StreamReader(sFile)
+                        Dim obj As clsMiscSettings = CType(xmlSer.Deserialize(sReader), clsMiscSettings)
+                        sReader.Close()
+                        Return obj
+                    End Using
                 End If
             Else
                 Return New clsMiscSettings
