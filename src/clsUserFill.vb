@@ -37,6 +37,9 @@ Imports System.Runtime.Serialization.Formatters.Binary
         bf.Binder = New UserFillBinder
         uf = CType(bf.Deserialize(fs), clsUserFill)
         ID = uf.ID
+        IsAngled = uf.IsAngled
+        Name = uf.Name
+        Dots = uf.Dots
     End Sub
 
     Public Sub Save(ByVal fs As FileStream)
