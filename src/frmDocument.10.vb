@@ -595,6 +595,7 @@ Partial Public Class frmDocument
                         I.UndoType = modEnums.UndoType.UNDO_CHANGE
                         fi.CopyItem(Itm)
                         Itm.CopyItem(I)
+                        Itm.IsFirst = ISFirst
                     End If
                 Next
             End If
