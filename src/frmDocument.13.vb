@@ -368,356 +368,360 @@ Partial Public Class frmDocument
             Dim itm As clsLaceItem
             Dim cont As Boolean
 
-            ' Items are read until Read returns False. Everything after them (layers, fonts, grid)
-            ' is read in a fixed order that depends on ver.
-            Do While True
+            Try
 
-                ' Every item read consumes a GUID, including the final failed read that ends the
-                ' loop.
-                itm = New clsLaceItem(GUID)
-                GUID += 1
-                If itm.Read(reader, ver) = True Then
-                    itm.Selected = False
-                    ' Items with an undefined type are loaded as dots.
-                    If itm.Type = modEnums.LaceItemType.LACEITEM_UNDEFINED Then
-                        itm.Type = modEnums.LaceItemType.LACEITEM_DOT
+                ' Items are read until Read returns False. Everything after them (layers, fonts, grid)
+                ' is read in a fixed order that depends on ver.
+                Do While True
+
+                    ' Every item read consumes a GUID, including the final failed read that ends the
+                    ' loop.
+                    itm = New clsLaceItem(GUID)
+                    GUID += 1
+                    If itm.Read(reader, ver) = True Then
+                        itm.Selected = False
+                        ' Items with an undefined type are loaded as dots.
+                        If itm.Type = modEnums.LaceItemType.LACEITEM_UNDEFINED Then
+                            itm.Type = modEnums.LaceItemType.LACEITEM_DOT
+                        End If
+                        Items.Add(itm)
+                        cont = True
+                    Else
+                        cont = False
                     End If
-                    Items.Add(itm)
-                    cont = True
-                Else
-                    cont = False
-                End If
-                If cont = False Then Exit Do
+                    If cont = False Then Exit Do
 
-            Loop
-            itm = Nothing
+                Loop
+                itm = Nothing
 
-            'layers active/locked
-            For count = 0 To 20
-                Dim lay As Byte
-                lay = reader.ReadByte
-                Layers.Active(count) = CBool(lay And 1)
-                Layers.Locked(count) = CBool(lay And 2)
-            Next
-            ' Stored as a 16-bit value, and CByte throws if it exceeds 255.
-            Layers.CurrentLayer = CByte(reader.ReadUInt16)
-
-            If ver > 5 Then
+                'layers active/locked
                 For count = 0 To 20
-                    Layers.Colour(count) = ReadColour(reader)
-                    ' Each name is reset to the numbered default here. Version 7 overwrites the
-                    ' first 20 further down.
-                    Layers.LayerName(count) = My.Resources.Layer_Initial_Colon__ & (count + 1).ToString
+                    Dim lay As Byte
+                    lay = reader.ReadByte
+                    Layers.Active(count) = CBool(lay And 1)
+                    Layers.Locked(count) = CBool(lay And 2)
                 Next
-                Layers.UseLayerColours = reader.ReadBoolean
-            End If
+                ' Stored as a 16-bit value, and CByte throws if it exceeds 255.
+                Layers.CurrentLayer = CByte(reader.ReadUInt16)
 
-            ' Versions 5 and 6 store one more colour here. It is read only to keep the stream
-            ' position.
-            If ver < 7 Then ReadColour(reader)
-
-            Dim lf As New LOGFONT
-            Dim ilslf As New LOGFONT
-            Dim ilslogf As New ILSLOGFONT
-
-            ' Version 6 and later store the font record with 32-bit fields. Version 5 uses 16-bit
-            ' fields, so the two layouts are read differently.
-            If ver > 5 Then
-                With lf
-                    .lfHeight = reader.ReadUInt32
-                    .lfWidth = reader.ReadUInt32
-                    .lfEscapement = reader.ReadUInt32
-                    .lfOrientation = reader.ReadUInt32
-                    .lfWeight = reader.ReadUInt32
-                    .lfItalic = reader.ReadByte
-                    .lfUnderline = reader.ReadByte
-                    .lfStrikeOut = reader.ReadByte
-                    .lfCharSet = reader.ReadByte
-                    .lfOutPrecision = reader.ReadByte
-                    .lfClipPrecision = reader.ReadByte
-                    .lfQuality = reader.ReadByte
-                    .lfPitchAndFamily = reader.ReadByte
-                    .lfFaceName = reader.ReadBytes(32)
-                End With
-                Dim fc As String
-                Dim fs As FontStyle
-                fc = ConvertToString(lf.lfFaceName)
-                fc = StripNulls(fc)
-                fs = FontStyle.Regular
-                If lf.lfItalic Then fs = fs Or FontStyle.Italic
-                ' Only a weight of exactly 700 maps to bold, and other heavy weights load as
-                ' regular.
-                If lf.lfWeight = 700 Then fs = fs Or FontStyle.Bold
-                For Each itm In Items
-                    If itm.Type = modEnums.LaceItemType.LACEITEM_TEXT And itm.TextType = modEnums.ElementGroup.TEXTGROUP_DESIGN Then
-                        itm.TextFontFace = fc
-                        itm.TextFontStyle = fs
-                    End If
-                Next
-            Else
-                With ilslogf
-                    .lfHeight = reader.ReadInt16
-                    .lfWeight = reader.ReadInt16
-                    .lfEscapement = reader.ReadInt16
-                    .lfOrientation = reader.ReadInt16
-                    .lfWeight = reader.ReadInt16
-                    .lfItalic = reader.ReadByte
-                    .lfUnderline = reader.ReadByte
-                    .lfStrikeOut = reader.ReadByte
-                    .lfCharSet = reader.ReadByte
-                    .lfOutPrecision = reader.ReadByte
-                    .lfClipPrecision = reader.ReadByte
-                    .lfQuality = reader.ReadByte
-                    .lfPitchAndFamily = reader.ReadByte
-                    .lfFaceName = reader.ReadBytes(32)
-                End With
-                Dim fc As String
-                Dim fs As FontStyle
-                fc = ConvertToString(ilslogf.lfFaceName)
-                fs = FontStyle.Regular
-                If ilslogf.lfItalic Then fs = fs Or FontStyle.Italic
-                If ilslogf.lfWeight = 700 Then fs = fs Or FontStyle.Bold
-                For Each itm In Items
-                    If itm.Type = modEnums.LaceItemType.LACEITEM_TEXT And itm.TextType = modEnums.ElementGroup.TEXTGROUP_DESIGN Then
-                        itm.TextFontFace = fc
-                        itm.TextFontStyle = fs
-                    End If
-                Next
-            End If
-
-            ' Version 7 adds a second font record for text items whose TextType is above
-            ' TEXTGROUP_DESIGN. Design text keeps the first record.
-            If ver = 7 Then
-
-                With ilslf
-                    .lfHeight = reader.ReadInt32
-                    .lfWidth = reader.ReadInt32
-                    .lfEscapement = reader.ReadInt32
-                    .lfOrientation = reader.ReadInt32
-                    .lfWeight = reader.ReadInt32
-                    .lfItalic = reader.ReadByte
-                    .lfUnderline = reader.ReadByte
-                    .lfStrikeOut = reader.ReadByte
-                    .lfCharSet = reader.ReadByte
-                    .lfOutPrecision = reader.ReadByte
-                    .lfClipPrecision = reader.ReadByte
-                    .lfQuality = reader.ReadByte
-                    .lfPitchAndFamily = reader.ReadByte
-                    .lfFaceName = reader.ReadBytes(32)
-                End With
-                Dim fc As String
-                Dim fs As FontStyle
-                fc = ConvertToString(ilslf.lfFaceName)
-                fs = FontStyle.Regular
-                If ilslf.lfItalic Then fs = fs Or FontStyle.Italic
-                If ilslf.lfWeight = 700 Then fs = fs Or FontStyle.Bold
-                For Each itm In Items
-                    If itm.Type = modEnums.LaceItemType.LACEITEM_TEXT And itm.TextType > modEnums.ElementGroup.TEXTGROUP_DESIGN Then
-                        itm.TextFontFace = fc
-                        itm.TextFontStyle = fs
-                    End If
-                Next
-
-            End If
-
-            With Grid
-
-                .Type = CType(reader.ReadUInt16, modEnums.GridType)
-                ' Captured before the remapping below changes .Type, because RescaleItem needs the
-                ' grid type as it was stored in the file.
-                legacyGridType = .Type
-
-                .Corner = CBool(reader.ReadUInt16)
-                ' VB converts True to -1, so gridcorner is -1 for a cornered legacy grid and 0
-                ' otherwise. ProcessLoadedPoint multiplies its base offsets by this value, which
-                ' makes them negative.
-                gridcorner = CInt(.Corner)
-
-                .DotColor = ReadColour(reader)
-                .LineColor = ReadColour(reader)
-                .HighlightColor = ReadColour(reader)
-                .BackgroundColor = ReadColour(reader)
-                .Show = CBool(reader.ReadUInt16)
-                .Lines = CByte(reader.ReadUInt16)
-                .Ground = CByte(reader.ReadUInt16)
-                .PRatio = CSng(reader.ReadDouble)
-                .DotSize = CByte(reader.ReadUInt16 + 2) 'seems to be processed differently on loading, deduct 2 each time
-                .Snap = CBool(reader.ReadUInt16)
                 If ver > 5 Then
-                    .QtrPolar = reader.ReadBoolean
-                Else
-                    .QtrPolar = False
+                    For count = 0 To 20
+                        Layers.Colour(count) = ReadColour(reader)
+                        ' Each name is reset to the numbered default here. Version 7 overwrites the
+                        ' first 20 further down.
+                        Layers.LayerName(count) = My.Resources.Layer_Initial_Colon__ & (count + 1).ToString
+                    Next
+                    Layers.UseLayerColours = reader.ReadBoolean
                 End If
 
-                If ver = 7 Then
-                    'angle added for version 7
-                    .Angle = reader.ReadSingle
-                    .GuidelineColor = ReadColour(reader)
-                    .DrawAngle = reader.ReadUInt32
-                    ' In version 7 files Centre_Square is still remapped to Polar, while other
-                    ' types keep their stored angle.
-                    If .Type = modEnums.GridType.Centre_Square Then .Type = modEnums.GridType.Polar
+                ' Versions 5 and 6 store one more colour here. It is read only to keep the stream
+                ' position.
+                If ver < 7 Then ReadColour(reader)
+
+                Dim lf As New LOGFONT
+                Dim ilslf As New LOGFONT
+                Dim ilslogf As New ILSLOGFONT
+
+                ' Version 6 and later store the font record with 32-bit fields. Version 5 uses 16-bit
+                ' fields, so the two layouts are read differently.
+                If ver > 5 Then
+                    With lf
+                        .lfHeight = reader.ReadUInt32
+                        .lfWidth = reader.ReadUInt32
+                        .lfEscapement = reader.ReadUInt32
+                        .lfOrientation = reader.ReadUInt32
+                        .lfWeight = reader.ReadUInt32
+                        .lfItalic = reader.ReadByte
+                        .lfUnderline = reader.ReadByte
+                        .lfStrikeOut = reader.ReadByte
+                        .lfCharSet = reader.ReadByte
+                        .lfOutPrecision = reader.ReadByte
+                        .lfClipPrecision = reader.ReadByte
+                        .lfQuality = reader.ReadByte
+                        .lfPitchAndFamily = reader.ReadByte
+                        .lfFaceName = reader.ReadBytes(32)
+                    End With
+                    Dim fc As String
+                    Dim fs As FontStyle
+                    fc = ConvertToString(lf.lfFaceName)
+                    fc = StripNulls(fc)
+                    fs = FontStyle.Regular
+                    If lf.lfItalic Then fs = fs Or FontStyle.Italic
+                    ' Only a weight of exactly 700 maps to bold, and other heavy weights load as
+                    ' regular.
+                    If lf.lfWeight = 700 Then fs = fs Or FontStyle.Bold
+                    For Each itm In Items
+                        If itm.Type = modEnums.LaceItemType.LACEITEM_TEXT And itm.TextType = modEnums.ElementGroup.TEXTGROUP_DESIGN Then
+                            itm.TextFontFace = fc
+                            itm.TextFontStyle = fs
+                        End If
+                    Next
                 Else
-                    ' Before version 7 no angle is stored. Each legacy grid type becomes Angled
-                    ' with a fixed angle, and Centre_Square becomes Polar.
-                    .DrawAngle = 90
-                    .Angle = 45
-                    Select Case .Type
-                        Case modEnums.GridType.Angled
-                            .Angle = 45
-                            .Type = modEnums.GridType.Angled
-                        Case modEnums.GridType.User
-                            .Angle = 52
-                            .Type = modEnums.GridType.Angled
-                        Case modEnums.GridType.Polar
-                            .Angle = 54
-                            .Type = modEnums.GridType.Angled
-                        Case modEnums.GridType.Ground_Square
-                            .Angle = 56
-                            .Type = modEnums.GridType.Angled
-                        Case modEnums.GridType.Ground_Triangle
-                            .Angle = 60
-                            .Type = modEnums.GridType.Angled
-                        Case modEnums.GridType.Ground_Hexagon
-                            .Angle = 72
-                            .Type = modEnums.GridType.Angled
-                        Case modEnums.GridType.Centre_Square
-                            .Angle = 45
-                            .Type = modEnums.GridType.Polar
-                    End Select
+                    With ilslogf
+                        .lfHeight = reader.ReadInt16
+                        .lfWeight = reader.ReadInt16
+                        .lfEscapement = reader.ReadInt16
+                        .lfOrientation = reader.ReadInt16
+                        .lfWeight = reader.ReadInt16
+                        .lfItalic = reader.ReadByte
+                        .lfUnderline = reader.ReadByte
+                        .lfStrikeOut = reader.ReadByte
+                        .lfCharSet = reader.ReadByte
+                        .lfOutPrecision = reader.ReadByte
+                        .lfClipPrecision = reader.ReadByte
+                        .lfQuality = reader.ReadByte
+                        .lfPitchAndFamily = reader.ReadByte
+                        .lfFaceName = reader.ReadBytes(32)
+                    End With
+                    Dim fc As String
+                    Dim fs As FontStyle
+                    fc = ConvertToString(ilslogf.lfFaceName)
+                    fs = FontStyle.Regular
+                    If ilslogf.lfItalic Then fs = fs Or FontStyle.Italic
+                    If ilslogf.lfWeight = 700 Then fs = fs Or FontStyle.Bold
+                    For Each itm In Items
+                        If itm.Type = modEnums.LaceItemType.LACEITEM_TEXT And itm.TextType = modEnums.ElementGroup.TEXTGROUP_DESIGN Then
+                            itm.TextFontFace = fc
+                            itm.TextFontStyle = fs
+                        End If
+                    Next
                 End If
 
-            End With
-
-            'Load Draw parameters
-
-            If ver > 5 Then
-
+                ' Version 7 adds a second font record for text items whose TextType is above
+                ' TEXTGROUP_DESIGN. Design text keeps the first record.
                 If ver = 7 Then
 
-                    With Draw
-
-                        .LeafWidth = reader.ReadUInt16
-                        .GimpWidth = reader.ReadUInt16
-                        .CurvedGimpWidth = reader.ReadUInt16
-                        .SmoothWidth = reader.ReadUInt16
-                        .ArrowWidth = reader.ReadUInt16
-                        .ArrowSize = reader.ReadUInt16
-                        .FanDepth = reader.ReadUInt16
-                        .TallySize = reader.ReadUInt16
-                        .RosegroundSize = reader.ReadUInt16
-
+                    With ilslf
+                        .lfHeight = reader.ReadInt32
+                        .lfWidth = reader.ReadInt32
+                        .lfEscapement = reader.ReadInt32
+                        .lfOrientation = reader.ReadInt32
+                        .lfWeight = reader.ReadInt32
+                        .lfItalic = reader.ReadByte
+                        .lfUnderline = reader.ReadByte
+                        .lfStrikeOut = reader.ReadByte
+                        .lfCharSet = reader.ReadByte
+                        .lfOutPrecision = reader.ReadByte
+                        .lfClipPrecision = reader.ReadByte
+                        .lfQuality = reader.ReadByte
+                        .lfPitchAndFamily = reader.ReadByte
+                        .lfFaceName = reader.ReadBytes(32)
                     End With
+                    Dim fc As String
+                    Dim fs As FontStyle
+                    fc = ConvertToString(ilslf.lfFaceName)
+                    fs = FontStyle.Regular
+                    If ilslf.lfItalic Then fs = fs Or FontStyle.Italic
+                    If ilslf.lfWeight = 700 Then fs = fs Or FontStyle.Bold
+                    For Each itm In Items
+                        If itm.Type = modEnums.LaceItemType.LACEITEM_TEXT And itm.TextType > modEnums.ElementGroup.TEXTGROUP_DESIGN Then
+                            itm.TextFontFace = fc
+                            itm.TextFontStyle = fs
+                        End If
+                    Next
 
-                    'colours
-                    With Colours
-                        .Dot = ReadColour(reader)
-                        .Gimp = ReadColour(reader)
-                        .CurvedGimp = ReadColour(reader)
-                        .Tally = ReadColour(reader)
-                        .Rose = ReadColour(reader)
-                        .Leaf = ReadColour(reader)
-                        .Text = ReadColour(reader)
-                        .SmoothCurve = ReadColour(reader)
-                        .Arrow = ReadColour(reader)
-                        'Not Used - was File
-                        ReadColour(reader)
-                    End With
+                End If
 
-                    ' These settings are read and discarded. Every read must stay, in the same
-                    ' order and size, or all following fields shift.
-                    reader.ReadUInt16() 'Old file setting DefaultColourLine
-                    reader.ReadUInt16() 'Old file setting DefaultColourDots
-                    reader.ReadUInt16() 'Old file setting DefaultGridDotColour
-                    reader.ReadUInt16() 'Old file setting DefaultGridLineColour
-                    reader.ReadUInt16() 'Old file setting DefaultGridHighlightColour
-                    reader.ReadUInt16() 'Old file setting DefaultGridBackgroundColour
-                    reader.ReadUInt16() 'Old file setting OutputFileFormat
-                    reader.ReadDouble() 'Old file setting OutputEPSScale
-                    reader.ReadUInt16() 'Old file setting OutputJPGQual
-                    reader.ReadBoolean() 'Old file setting OutputHideGrid
-                    ReadColour(reader) 'Old file setting OutputColBack 
-                    reader.ReadUInt16() 'Old file setting Autosave
-                    reader.ReadUInt16() 'Old file setting AutosaveVal
-                    reader.ReadUInt16() 'Old file setting AutosaveInterval
-                    reader.ReadBoolean() 'Old file setting SaveOverwrite
-                    reader.ReadSingle() 'Old file setting ConsoleScale - not used in new GUI apps
-                    'Not Used - was ArtPath
-                    reader.ReadBoolean()
-                    'Not used - was ArtFile(4)
-                    reader.ReadUInt16()
-                    reader.ReadBoolean()
-                    reader.ReadUInt16()
-                    reader.ReadInt32()
-                    reader.ReadInt32()
-                    reader.ReadUInt16()
-                    reader.ReadUInt16()
-                    reader.ReadUInt16()
-                    reader.ReadUInt16() 'Unused spare 
-                    reader.ReadBytes(5) 'no equivalent entry in LECAD file
-                    reader.ReadBytes(5) 'no equivalent entry in LECAD file
-                    reader.ReadBytes(126) 'Unused Spare 
-                    reader.ReadByte()
-                    reader.ReadByte()
-                    reader.ReadByte()
-                    reader.ReadByte()
-                    reader.ReadByte()
-                    reader.ReadByte()
-                    reader.ReadByte()
-                    reader.ReadByte()
-                    reader.ReadByte()
+                With Grid
 
-                    Dim pos As Integer
-                    ' Only 20 layer names are stored, although 21 layer flags and colours are read
-                    ' above, so the 21st keeps its default name.
-                    For pos = 0 To 19
-                        Dim Temp As Byte()
-                        ReDim Temp(19)
+                    .Type = CType(reader.ReadUInt16, modEnums.GridType)
+                    ' Captured before the remapping below changes .Type, because RescaleItem needs the
+                    ' grid type as it was stored in the file.
+                    legacyGridType = .Type
 
-                        Temp = reader.ReadBytes(20)
-                        Layers.LayerName(pos) = ConvertToString(Temp)
-                    Next pos
+                    .Corner = CBool(reader.ReadUInt16)
+                    ' VB converts True to -1, so gridcorner is -1 for a cornered legacy grid and 0
+                    ' otherwise. ProcessLoadedPoint multiplies its base offsets by this value, which
+                    ' makes them negative.
+                    gridcorner = CInt(.Corner)
 
-                    'GUIDELINES
-                    'available from version 7 on
+                    .DotColor = ReadColour(reader)
+                    .LineColor = ReadColour(reader)
+                    .HighlightColor = ReadColour(reader)
+                    .BackgroundColor = ReadColour(reader)
+                    .Show = CBool(reader.ReadUInt16)
+                    .Lines = CByte(reader.ReadUInt16)
+                    .Ground = CByte(reader.ReadUInt16)
+                    .PRatio = CSng(reader.ReadDouble)
+                    .DotSize = CByte(reader.ReadUInt16 + 2) 'seems to be processed differently on loading, deduct 2 each time
+                    .Snap = CBool(reader.ReadUInt16)
+                    If ver > 5 Then
+                        .QtrPolar = reader.ReadBoolean
+                    Else
+                        .QtrPolar = False
+                    End If
 
-                    Dim gl As Guideline
-                    ' The list ends when Read returns False or throws, normally at the end of the
-                    ' stream. Guidelines with neither coordinate above zero are dropped.
-                    Do While True
+                    If ver = 7 Then
+                        'angle added for version 7
+                        .Angle = reader.ReadSingle
+                        .GuidelineColor = ReadColour(reader)
+                        .DrawAngle = reader.ReadUInt32
+                        ' In version 7 files Centre_Square is still remapped to Polar, while other
+                        ' types keep their stored angle.
+                        If .Type = modEnums.GridType.Centre_Square Then .Type = modEnums.GridType.Polar
+                    Else
+                        ' Before version 7 no angle is stored. Each legacy grid type becomes Angled
+                        ' with a fixed angle, and Centre_Square becomes Polar.
+                        .DrawAngle = 90
+                        .Angle = 45
+                        Select Case .Type
+                            Case modEnums.GridType.Angled
+                                .Angle = 45
+                                .Type = modEnums.GridType.Angled
+                            Case modEnums.GridType.User
+                                .Angle = 52
+                                .Type = modEnums.GridType.Angled
+                            Case modEnums.GridType.Polar
+                                .Angle = 54
+                                .Type = modEnums.GridType.Angled
+                            Case modEnums.GridType.Ground_Square
+                                .Angle = 56
+                                .Type = modEnums.GridType.Angled
+                            Case modEnums.GridType.Ground_Triangle
+                                .Angle = 60
+                                .Type = modEnums.GridType.Angled
+                            Case modEnums.GridType.Ground_Hexagon
+                                .Angle = 72
+                                .Type = modEnums.GridType.Angled
+                            Case modEnums.GridType.Centre_Square
+                                .Angle = 45
+                                .Type = modEnums.GridType.Polar
+                        End Select
+                    End If
+
+                End With
+
+                'Load Draw parameters
+
+                If ver > 5 Then
+
+                    If ver = 7 Then
+
+                        With Draw
+
+                            .LeafWidth = reader.ReadUInt16
+                            .GimpWidth = reader.ReadUInt16
+                            .CurvedGimpWidth = reader.ReadUInt16
+                            .SmoothWidth = reader.ReadUInt16
+                            .ArrowWidth = reader.ReadUInt16
+                            .ArrowSize = reader.ReadUInt16
+                            .FanDepth = reader.ReadUInt16
+                            .TallySize = reader.ReadUInt16
+                            .RosegroundSize = reader.ReadUInt16
+
+                        End With
+
+                        'colours
+                        With Colours
+                            .Dot = ReadColour(reader)
+                            .Gimp = ReadColour(reader)
+                            .CurvedGimp = ReadColour(reader)
+                            .Tally = ReadColour(reader)
+                            .Rose = ReadColour(reader)
+                            .Leaf = ReadColour(reader)
+                            .Text = ReadColour(reader)
+                            .SmoothCurve = ReadColour(reader)
+                            .Arrow = ReadColour(reader)
+                            'Not Used - was File
+                            ReadColour(reader)
+                        End With
+
+                        ' These settings are read and discarded. Every read must stay, in the same
+                        ' order and size, or all following fields shift.
+                        reader.ReadUInt16() 'Old file setting DefaultColourLine
+                        reader.ReadUInt16() 'Old file setting DefaultColourDots
+                        reader.ReadUInt16() 'Old file setting DefaultGridDotColour
+                        reader.ReadUInt16() 'Old file setting DefaultGridLineColour
+                        reader.ReadUInt16() 'Old file setting DefaultGridHighlightColour
+                        reader.ReadUInt16() 'Old file setting DefaultGridBackgroundColour
+                        reader.ReadUInt16() 'Old file setting OutputFileFormat
+                        reader.ReadDouble() 'Old file setting OutputEPSScale
+                        reader.ReadUInt16() 'Old file setting OutputJPGQual
+                        reader.ReadBoolean() 'Old file setting OutputHideGrid
+                        ReadColour(reader) 'Old file setting OutputColBack 
+                        reader.ReadUInt16() 'Old file setting Autosave
+                        reader.ReadUInt16() 'Old file setting AutosaveVal
+                        reader.ReadUInt16() 'Old file setting AutosaveInterval
+                        reader.ReadBoolean() 'Old file setting SaveOverwrite
+                        reader.ReadSingle() 'Old file setting ConsoleScale - not used in new GUI apps
+                        'Not Used - was ArtPath
+                        reader.ReadBoolean()
+                        'Not used - was ArtFile(4)
+                        reader.ReadUInt16()
+                        reader.ReadBoolean()
+                        reader.ReadUInt16()
+                        reader.ReadInt32()
+                        reader.ReadInt32()
+                        reader.ReadUInt16()
+                        reader.ReadUInt16()
+                        reader.ReadUInt16()
+                        reader.ReadUInt16() 'Unused spare 
+                        reader.ReadBytes(5) 'no equivalent entry in LECAD file
+                        reader.ReadBytes(5) 'no equivalent entry in LECAD file
+                        reader.ReadBytes(126) 'Unused Spare 
+                        reader.ReadByte()
+                        reader.ReadByte()
+                        reader.ReadByte()
+                        reader.ReadByte()
+                        reader.ReadByte()
+                        reader.ReadByte()
+                        reader.ReadByte()
+                        reader.ReadByte()
+                        reader.ReadByte()
+
+                        Dim pos As Integer
+                        ' Only 20 layer names are stored, although 21 layer flags and colours are read
+                        ' above, so the 21st keeps its default name.
+                        For pos = 0 To 19
+                            Dim Temp As Byte()
+                            ReDim Temp(19)
+
+                            Temp = reader.ReadBytes(20)
+                            Layers.LayerName(pos) = ConvertToString(Temp)
+                        Next pos
+
+                        'GUIDELINES
+                        'available from version 7 on
+
+                        Dim gl As Guideline
+                        ' The list ends when Read returns False or throws, normally at the end of the
+                        ' stream. Guidelines with neither coordinate above zero are dropped.
+                        Do While True
 
 
-                        gl = New Guideline
-                        Try
-                            If gl.Read(reader) = True Then
-                                If gl.xypos.X > 0 Or gl.xypos.Y > 0 Then
-                                    Guidelines.Add(gl)
+                            gl = New Guideline
+                            Try
+                                If gl.Read(reader) = True Then
+                                    If gl.xypos.X > 0 Or gl.xypos.Y > 0 Then
+                                        Guidelines.Add(gl)
+                                    End If
+                                    cont = True
+                                Else
+                                    cont = False
                                 End If
-                                cont = True
-                            Else
+                            Catch ex As Exception
                                 cont = False
-                            End If
-                        Catch ex As Exception
-                            cont = False
-                        End Try
+                            End Try
 
-                        If cont = False Then Exit Do
+                            If cont = False Then Exit Do
 
-                    Loop
-                    gl = Nothing
+                        Loop
+                        gl = Nothing
 
 
-                Else
+                    Else
 
-                    ' Version 6 stores legacy curves here in place of the version 7 settings
-                    ' block.
-                    LoadLegacyCurves(reader) 'from V8 on, curves processed in clsLaceItems
+                        ' Version 6 stores legacy curves here in place of the version 7 settings
+                        ' block.
+                        LoadLegacyCurves(reader) 'from V8 on, curves processed in clsLaceItems
+
+                    End If
 
                 End If
 
-            End If
-
-            inputStream.Close()
+            Finally
+                inputStream.Close()
+            End Try
             inputStream = Nothing
 
             ' Runs after the stream is closed and works only on the items already in memory.
