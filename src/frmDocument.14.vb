@@ -253,6 +253,7 @@ Partial Public Class frmDocument
             .selAngle = 30
             .selRadial = 0
             If .ShowDialog = DialogResult.Cancel Then
+                dc.Dispose()
                 Exit Sub
             Else
                 'get values
@@ -301,6 +302,8 @@ Partial Public Class frmDocument
             'give some feedback
             newitem.DrawItem(Me, dc, LacePanel.RasterOps.R2_COPYPEN)
         Next item
+
+        dc.Dispose()
 
         'repaint
         screen.Refresh()
@@ -642,6 +645,8 @@ Partial Public Class frmDocument
         For Each nitem In seldups
             Items.Add(nitem)
         Next
+        dc.Dispose()
+        M.Dispose()
         frm.SetStatusBarValues()
         screen.Refresh()
 
