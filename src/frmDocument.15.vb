@@ -115,7 +115,7 @@ Partial Public Class frmDocument
 		If e.Delta < 0 Then
 			' Each notch moves the slider by 5, clamped to 0–200. A notch at the limit does
 			' nothing, so no zoom command is run.
-			If CurrZoom > 4 Then
+			If CurrZoom > 0 Then
 				CurrZoom -= 5
 				If CurrZoom < 0 Then CurrZoom = 0
 				CommandZoom.SetValue("Value", CurrZoom)
@@ -509,6 +509,8 @@ Partial Public Class frmDocument
 				End If
 			End If
 		Next
+		whitedash.Dispose() : reddash.Dispose() : whitesolid.Dispose() : redsolid.Dispose()
+		whitesolidbrush.Dispose() : redsolidbrush.Dispose()
 	End Sub
 
 	''' <summary>
