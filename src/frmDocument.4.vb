@@ -272,7 +272,7 @@ Partial Public Class frmDocument
                     Dim CircPos As Double
                     Dim d4 As clsLaceItem
                     ' This branch adds dots only; Dashing has no effect here.
-                    For CircPos = offang To offang + PI * 2 Step diff
+                    For CircPos = offang To offang + PI * 2 - diff / 2 Step diff
 
                         d4 = New clsLaceItem(GUID)
                         GUID = GUID + 1
@@ -649,7 +649,7 @@ Partial Public Class frmDocument
                 ndot.Layer = Item.Layer
                 ndot.Selected = False
                 ndot.Width = 1
-                CurvePos = CurvePoint(j, NumOfDots)
+                CurvePos = CurvePoint(j + 1, NumOfDots - 1)
                 ndot.StartPt.X = CurvePos.X
                 ndot.StartPt.Y = CurvePos.Y
                 ndot.EndPt = ndot.StartPt
