@@ -55,25 +55,27 @@ Partial Public Class frmDocument
             NumDots = DistanceBetween / (screen.GetYF(Me) * 6)
 
             If KeepLine Then
-                Dim f As New frmTrailOptions()
-                f.selDistanceFromLine = screen.GetXF(Me)
-                f.selNumOfDots = NumDots
-                If f.ShowDialog() = Windows.Forms.DialogResult.Cancel Then Exit Sub
-                sz = CSng(f.selDistanceFromLine)
-                If sz < 1 Then
-                    sz = 1
-                End If
-                If sz > 20 Then sz = 20
+                Using f As New frmTrailOptions()
+                    f.selDistanceFromLine = screen.GetXF(Me)
+                    f.selNumOfDots = NumDots
+                    If f.ShowDialog() = Windows.Forms.DialogResult.Cancel Then Exit Sub
+                    sz = CSng(f.selDistanceFromLine)
+                    If sz < 1 Then
+                        sz = 1
+                    End If
+                    If sz > 20 Then sz = 20
 
-                ' The dialog asks for a number of dots, but NumDots counts gaps because the loop
-                ' below is inclusive. Asking for 8 gives 7 gaps and 8 dots, and at least 2 dots
-                ' are always made.
-                selz = f.selNumOfDots - 1
+                    ' The dialog asks for a number of dots, but NumDots counts gaps because the loop
+                    ' below is inclusive. Asking for 8 gives 7 gaps and 8 dots, and at least 2 dots
+                    ' are always made.
+                    selz = f.selNumOfDots - 1
 
-                If selz < 1.0# Then selz = 1
-                NumDots = selz
+                    If selz < 1.0# Then selz = 1
+                    NumDots = selz
+                End Using
             End If
 
+            NumDots = Math.Max(1.0#, Math.Round(NumDots))
             DistanceBetween = DistanceBetween / NumDots
             dx = Fix(OrigItem.EndPt.X) - Fix(OrigItem.StartPt.X)
             dy = Fix(OrigItem.EndPt.Y) - Fix(OrigItem.StartPt.Y)
@@ -185,20 +187,22 @@ Partial Public Class frmDocument
             ' value is used as it is.
             Steps = BezLen / (screen.GetYF(Me) * 6)
             If KeepLine Then
-                Dim f As New frmTrailOptions()
-                f.selDistanceFromLine = screen.GetXF(Me)
-                f.selNumOfDots = Steps
-                If f.ShowDialog() = Windows.Forms.DialogResult.Cancel Then Exit Sub
-                sz = f.selDistanceFromLine
-                If sz < 1 Then
-                    sz = 1
-                End If
-                If sz > 20 Then sz = 20
+                Using f As New frmTrailOptions()
+                    f.selDistanceFromLine = screen.GetXF(Me)
+                    f.selNumOfDots = Steps
+                    If f.ShowDialog() = Windows.Forms.DialogResult.Cancel Then Exit Sub
+                    sz = f.selDistanceFromLine
+                    If sz < 1 Then
+                        sz = 1
+                    End If
+                    If sz > 20 Then sz = 20
 
-                Steps = f.selNumOfDots
-                If Steps < 1.0# Then Steps = 1
+                    Steps = f.selNumOfDots
+                    If Steps < 1.0# Then Steps = 1
+                End Using
             End If
 
+            If Steps < 1 Then Steps = 1
             BezLen = BezLen / Steps
 
             Tilt = False
