@@ -68,14 +68,6 @@ Partial Public Class frmDocument
                         c.Selected = False
                         If fflip.SelLeaveOriginal Then
                             s.Selected = False
-                        Else
-                            ' Only the first SaveUndo call in the whole flip gets True; every
-                            ' later call, including the adds below, gets False.
-                            SaveUndo(s, UndoType.UNDO_DELETE, FirstTime)
-                            FirstTime = False
-                            ' Items are only flagged here. Removing them from Items inside this
-                            ' For Each would throw, so RemoveAll runs after the loop.
-                            s.DeleteIt = True
                         End If
                         If c.Type <> LaceItemType.LACEITEM_SUPERCURVE Then
                             Dim topnow As Integer
@@ -144,6 +136,15 @@ Partial Public Class frmDocument
                         If ItemValid(c) Then
                             c.Selected = True
                             newitems.Add(c)
+                            If Not fflip.SelLeaveOriginal Then
+                                ' Only the first SaveUndo call in the whole flip gets True; every
+                                ' later call, including the adds below, gets False.
+                                SaveUndo(s, UndoType.UNDO_DELETE, FirstTime)
+                                FirstTime = False
+                                ' Items are only flagged here. Removing them from Items inside this
+                                ' For Each would throw, so RemoveAll runs after the loop.
+                                s.DeleteIt = True
+                            End If
                         Else
                         End If
                     End If
@@ -255,18 +256,18 @@ Partial Public Class frmDocument
                                     c.StartPt.Offset(-1 * l, -1 * t)
                                     Dim newx As Double = c.StartPt.X * Math.Cos(Angle) - c.StartPt.Y * Math.Sin(Angle)
                                     Dim newy As Double = c.StartPt.X * Math.Sin(Angle) + c.StartPt.Y * Math.Cos(Angle)
-                                    ' Fix truncates toward zero, so 12.9 becomes 12 and -12.9
-                                    ' becomes -12. Each rotation can pull a point up to one unit
-                                    ' toward the centre.
-                                    c.StartPt.X = CInt(Fix(newx))
-                                    c.StartPt.Y = CInt(Fix(newy))
+                                    ' Round goes to the nearest integer, so 12.9 becomes 13 and
+                                    ' -12.9 becomes -13. Each rotation can move a point by at most
+                                    ' half a unit.
+                                    c.StartPt.X = CInt(Math.Round(newx))
+                                    c.StartPt.Y = CInt(Math.Round(newy))
                                     c.StartPt.Offset(l, t)
 
                                     c.EndPt.Offset(-1 * l, -1 * t)
                                     newx = c.EndPt.X * Math.Cos(Angle) - c.EndPt.Y * Math.Sin(Angle)
                                     newy = c.EndPt.X * Math.Sin(Angle) + c.EndPt.Y * Math.Cos(Angle)
-                                    c.EndPt.X = CInt(Fix(newx))
-                                    c.EndPt.Y = CInt(Fix(newy))
+                                    c.EndPt.X = CInt(Math.Round(newx))
+                                    c.EndPt.Y = CInt(Math.Round(newy))
                                     c.EndPt.Offset(l, t)
 
                                     ' Only curved gimps have their control points rotated; on
@@ -275,15 +276,15 @@ Partial Public Class frmDocument
                                         c.CtrlPt1.Offset(-1 * l, -1 * t)
                                         newx = c.CtrlPt1.X * Math.Cos(Angle) - c.CtrlPt1.Y * Math.Sin(Angle)
                                         newy = c.CtrlPt1.X * Math.Sin(Angle) + c.CtrlPt1.Y * Math.Cos(Angle)
-                                        c.CtrlPt1.X = CInt(Fix(newx))
-                                        c.CtrlPt1.Y = CInt(Fix(newy))
+                                        c.CtrlPt1.X = CInt(Math.Round(newx))
+                                        c.CtrlPt1.Y = CInt(Math.Round(newy))
                                         c.CtrlPt1.Offset(l, t)
 
                                         c.CtrlPt2.Offset(-1 * l, -1 * t)
                                         newx = c.CtrlPt2.X * Math.Cos(Angle) - c.CtrlPt2.Y * Math.Sin(Angle)
                                         newy = c.CtrlPt2.X * Math.Sin(Angle) + c.CtrlPt2.Y * Math.Cos(Angle)
-                                        c.CtrlPt2.X = CInt(Fix(newx))
-                                        c.CtrlPt2.Y = CInt(Fix(newy))
+                                        c.CtrlPt2.X = CInt(Math.Round(newx))
+                                        c.CtrlPt2.Y = CInt(Math.Round(newy))
                                         c.CtrlPt2.Offset(l, t)
                                     End If
                                 Else
@@ -416,7 +417,6 @@ Partial Public Class frmDocument
     ''' edited.
     ''' </summary>
     Public Sub DocLeftMouseDoubleClick(sender As Object, e As System.Windows.Forms.MouseEventArgs)
-        Dim g As System.Drawing.Graphics = Me.screen.CreateGraphics()
         ' An inactive or locked layer ignores the click.
         If Not Me.Layers.CurrentLayerActive Or Me.Layers.CurrentLayerLocked Then
             Exit Sub 'ignore mouse
