@@ -18,13 +18,21 @@ Public Class frmDotDash
   End Sub
 
   Private Sub cmdOK_Click(sender As System.Object, e As System.EventArgs) Handles cmdOK.Click
-    selNumOfDots = Integer.Parse(txtNumDots.Text)
+    If Not Integer.TryParse(txtNumDots.Text, selNumOfDots) Then
+      Me.DialogResult = Windows.Forms.DialogResult.None
+      txtNumDots.Focus()
+      Exit Sub
+    End If
     selLeaveOriginal = chkLeaveOriginal.Checked
     selSpaceEvenly = chkSpaceEvenly.Checked
     ' A hidden angle box always yields an offset of zero, so callers need not check ShowAngle
     ' themselves.
     If txtOffsetAngle.Visible Then
-      selOffsetAngle = Integer.Parse(txtOffsetAngle.Text)
+      If Not Integer.TryParse(txtOffsetAngle.Text, selOffsetAngle) Then
+        Me.DialogResult = Windows.Forms.DialogResult.None
+        txtOffsetAngle.Focus()
+        Exit Sub
+      End If
     Else
       selOffsetAngle = 0
     End If
