@@ -28,10 +28,14 @@ Public Class frmExportToPDF
 
         If g_PaperSize <> "" Then
             cmboPageSize.SelectedIndex = cmboPageSize.FindString(g_PaperSize)
+            If cmboPageSize.SelectedIndex < 0 Then cmboPageSize.SelectedIndex = 1
         Else
             cmboPageSize.SelectedIndex = 1  'Arbitrary default;   it also means "im using page size" when selected...
         End If
         cmboFixedSize.SelectedIndex = 7
+        chkFixed.Checked = g_UseFixedSizeDots
+        Dim dotIndex As Integer = CInt(Math.Round((g_FixedDotSize - 0.3) / 0.1))
+        If dotIndex >= 0 AndAlso dotIndex < cmboFixedSize.Items.Count Then cmboFixedSize.SelectedIndex = dotIndex
     End Sub
 
     Private Sub cmdOK_Click(sender As Object, e As EventArgs) Handles cmdOK.Click
