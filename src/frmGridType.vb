@@ -27,8 +27,8 @@ Public Class frmGridType
 
         With Me.Params
             ' The list holds 5 to 85 degrees, so the index is the angle minus 5 (45 gives 40); an
-            ' angle outside 5 to 85 has no item to select.
-            cmboAngle.SelectedIndex = CInt(.Angle) - 5
+            ' angle outside 5 to 85 selects the nearest end of the list.
+            cmboAngle.SelectedIndex = Math.Max(5, Math.Min(85, CInt(.Angle))) - 5
             txtUserAngle.Text = .Angle.ToString
             chkStraight.Checked = (.Type = modEnums.GridType.Straight)
             chkAngled.Checked = (.Type = modEnums.GridType.Angled)
@@ -47,13 +47,20 @@ Public Class frmGridType
     End Sub
 
     Private Sub cmdOK_Click(sender As System.Object, e As System.EventArgs) Handles cmdOK.Click
+        Dim userAngle, ratio As Single
+        Dim limitAngle As Integer
+        If Not Single.TryParse(txtRatio.Text, ratio) OrElse Not Integer.TryParse(txtLimitAngle.Text, limitAngle) OrElse
+            (chkUserAngle.Checked AndAlso Not Single.TryParse(txtUserAngle.Text, userAngle)) Then
+            MessageBox.Show("Please enter a valid number.")
+            Exit Sub
+        End If
         With Me.Params
             .Angle = cmboAngle.SelectedIndex() + 5
             ' Angled is the fallback; each later check overrides it, so the custom angle replaces
             ' the list angle only for the user type.
             .Type = modEnums.GridType.Angled
             If chkUserAngle.Checked Then
-                .Angle = Single.Parse(txtUserAngle.Text)
+                .Angle = userAngle
                 .Type = modEnums.GridType.User
             End If
             If chkStraight.Checked Then
@@ -62,8 +69,8 @@ Public Class frmGridType
             If chkPolar.Checked Then
                 .Type = modEnums.GridType.Polar
             End If
-            .PRatio = Single.Parse(txtRatio.Text)
-            .DrawAngle = Integer.Parse(txtLimitAngle.Text)
+            .PRatio = ratio
+            .DrawAngle = limitAngle
             .QtrPolar = chkLimitAngle.Checked
             .Corner = chkCorner.Checked
             If doc IsNot Nothing Then
