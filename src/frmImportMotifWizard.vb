@@ -115,44 +115,47 @@ Public Class frmImportMotifWizard
                 Dim sItem As clsLaceItem
 
                 For Each fi As FileInfo In aryFi
-                    file_stream = New System.IO.FileStream(fi.FullName, System.IO.FileMode.Open)
+                    file_stream = New System.IO.FileStream(fi.FullName, System.IO.FileMode.Open, System.IO.FileAccess.Read)
                     If file_stream Is Nothing Then
                         MessageBoxEx.Show(My.Resources.Resources.Cannot_open_file____ & fi.FullName & My.Resources.Resources._so_wizard_has_been_closed__, My.Resources.Resources.Import_Motifs__, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                         Exit Sub
                     End If
 
-                    Dim br As New System.IO.BinaryReader(file_stream)
-                    tmpHdr.Read(doc, file_stream, br)
-                    ' Default to 6, so only a header with Version 1 and an ID containing "LACERXP"
-                    ' (any case) is imported as format 7; every other file is skipped with a
-                    ' notice but still closed below.
-                    Dim nMasterVer As Integer = 6
-                    If tmpHdr.Version = 1 AndAlso tmpHdr.ID.ToUpper.Contains("LACERXP") = True Then
-                        nMasterVer = 7
-                    End If
-                    If nMasterVer < 7 Then
-                        MessageBoxEx.Show(My.Resources.Resources.Not_importing_motif_from_file____ & fi.FullName & My.Resources.Resources._as_it_is_not_a_Lace_R_XP_motif__It_may_be_from_Lace_2000_or_an_earlier_version_which_is_not_supported_in_Lace_8__, My.Resources.Resources.Import_Motifs__, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
-                    Else
-                        Dim tmpM As Motif = New Motif
-                        ' A new GUID is made for every import, so importing the same folder twice
-                        ' adds a second copy of each motif.
-                        tmpM.MotifID = Guid.NewGuid.ToString
-                        tmpM.MotifName = Path.GetFileNameWithoutExtension(fi.FullName)
-                        ' Items are read until a ControlObject item, which ends the list and is
-                        ' never added to the motif. Selected is cleared so imported items do not
-                        ' arrive selected.
-                        Do
-                            sItem = New clsLaceItem(0)
-                            sItem.Read(br, 7)
-                            If sItem.Type <> modEnums.LaceItemType.ControlObject Then
-                                sItem.Selected = False
-                                tmpM.MotifItems.Add(sItem)
-                            End If
-                        Loop Until sItem.Type = modEnums.LaceItemType.ControlObject
-                        desiredSection.Motifs.Add(tmpM)
-                    End If
-                    br.Close()
-                    file_stream.Close()
+                    Try
+                        Dim br As New System.IO.BinaryReader(file_stream)
+                        tmpHdr.Read(doc, file_stream, br)
+                        ' Default to 6, so only a header with Version 1 and an ID containing "LACERXP"
+                        ' (any case) is imported as format 7; every other file is skipped with a
+                        ' notice but still closed below.
+                        Dim nMasterVer As Integer = 6
+                        If tmpHdr.Version = 1 AndAlso tmpHdr.ID.ToUpper.Contains("LACERXP") = True Then
+                            nMasterVer = 7
+                        End If
+                        If nMasterVer < 7 Then
+                            MessageBoxEx.Show(My.Resources.Resources.Not_importing_motif_from_file____ & fi.FullName & My.Resources.Resources._as_it_is_not_a_Lace_R_XP_motif__It_may_be_from_Lace_2000_or_an_earlier_version_which_is_not_supported_in_Lace_8__, My.Resources.Resources.Import_Motifs__, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                        Else
+                            Dim tmpM As Motif = New Motif
+                            ' A new GUID is made for every import, so importing the same folder twice
+                            ' adds a second copy of each motif.
+                            tmpM.MotifID = Guid.NewGuid.ToString
+                            tmpM.MotifName = Path.GetFileNameWithoutExtension(fi.FullName)
+                            ' Items are read until a ControlObject item, which ends the list and is
+                            ' never added to the motif. Selected is cleared so imported items do not
+                            ' arrive selected.
+                            Do
+                                sItem = New clsLaceItem(0)
+                                sItem.Read(br, 7)
+                                If sItem.Type <> modEnums.LaceItemType.ControlObject Then
+                                    sItem.Selected = False
+                                    tmpM.MotifItems.Add(sItem)
+                                End If
+                            Loop Until sItem.Type = modEnums.LaceItemType.ControlObject
+                            desiredSection.Motifs.Add(tmpM)
+                        End If
+                        br.Close()
+                    Finally
+                        file_stream.Close()
+                    End Try
                 Next
                 ' Saved once, only after every file has been read.
                 doc.MyMotifs.SaveMotifCollection("")
