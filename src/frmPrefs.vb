@@ -119,8 +119,8 @@ Public Class frmPrefs
             ' screen.
             mdi.gPrefs.SaveDefault()
             TaskDialog.Show(New TaskDialogInfo("Lace8", eTaskDialogIcon.Information, My.Resources.Preferences_Saved__, My.Resources.The_selected_settings_have_been_saved_as_default___, eTaskDialogButton.Ok))
+            Me.DialogResult = Windows.Forms.DialogResult.OK   ' Close the dialog
         End If
-        Me.DialogResult = Windows.Forms.DialogResult.OK   ' Close the dialog
     End Sub
 
     Private Sub sliderArtistSpacing_ValueChanged(sender As Object, e As EventArgs) Handles sliderArtistSpacing.ValueChanged
