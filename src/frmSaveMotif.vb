@@ -158,9 +158,9 @@ Public Class frmSaveMotif
         ' An unchanged name ends here, before any lookup or save.
         If f.seltext = ListViewFolders.SelectedItems(0).Text Then Exit Sub
         Dim mf As MotifFolder = doc.MyMotifs.Folders.Find(Function(fo) fo.FolderName = ListViewFolders.SelectedItems(0).Text)
-        ' This is an exact, case-sensitive match, unlike the ToUpper check in AddAFolder, so a new
-        ' name that differs only in case counts as free.
-        Dim ff As MotifFolder = doc.MyMotifs.Folders.Find(Function(fo) fo.FolderName = f.seltext)
+        ' Other folders are compared without regard to case, as in AddAFolder; the selected folder
+        ' itself is skipped, so a new name that differs only in case counts as free.
+        Dim ff As MotifFolder = doc.MyMotifs.Folders.Find(Function(fo) fo IsNot mf AndAlso fo.FolderName.ToUpper = f.seltext.ToUpper)
         ' The list is cut down to the one new name, and the previous selection is dropped.
         If mf Is Nothing Then
             ' the selected folder has disappeared!
@@ -253,9 +253,9 @@ Public Class frmSaveMotif
         If f.ShowDialog() = Windows.Forms.DialogResult.Cancel Then Exit Sub
         If f.seltext = ListViewSections.SelectedItems(0).Text Then Exit Sub
         Dim ms As MotifSection = mf.Sections.Find(Function(s) s.SectionName = ListViewSections.SelectedItems(0).Text)
-        ' This lookup is case-sensitive as well, so a rename that changes only the case is
-        ' accepted.
-        Dim fs As MotifSection = mf.Sections.Find(Function(s) s.SectionName = f.seltext)
+        ' Other sections are compared without regard to case; the selected section is skipped, so a
+        ' rename that changes only the case is accepted.
+        Dim fs As MotifSection = mf.Sections.Find(Function(s) s IsNot ms AndAlso s.SectionName.ToUpper = f.seltext.ToUpper)
         If ms Is Nothing Then
             ' the selected section has disappeared!
             ' Simplest thing to do is to add a new section
