@@ -29,9 +29,9 @@ Public Class frmSelectThread
                 ' which would show the load error instead of an empty list.
                 If oPersistFile.Length > 0 Then
                     Dim s1 As New XmlSerializer(GetType(List(Of Thread)))
-                    Dim reader As StreamReader = New StreamReader(strFileName)
-                    ThreadList = s1.Deserialize(reader)
-                    reader.Close()
+                    Using reader As StreamReader = New StreamReader(strFileName)
+                        ThreadList = s1.Deserialize(reader)
+                    End Using
                 End If
             End If
             'now load the threads
