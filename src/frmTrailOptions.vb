@@ -12,8 +12,10 @@ Public Class frmTrailOptions
     End Sub
 
     Private Sub cmdOK_Click(sender As Object, e As EventArgs) Handles cmdOK.Click
-        selDistanceFromLine = txtDistanceFromLine.Text
-        selNumOfDots = txtNumDots.Text
+        Dim distance As Integer, dots As Integer
+        If Not Integer.TryParse(txtDistanceFromLine.Text, distance) OrElse Not Integer.TryParse(txtNumDots.Text, dots) Then Return
+        selDistanceFromLine = distance
+        selNumOfDots = dots
         ' cmdOK has no DialogResult in the designer, so setting it here closes the dialog.
         DialogResult = Windows.Forms.DialogResult.OK
     End Sub
