@@ -48,6 +48,10 @@ Public Class frmUpdate
 
     Private Sub client_DownloadCompleted(ByVal sender As [Object], ByVal e As System.ComponentModel.AsyncCompletedEventArgs)
         Dim downloadfile As String = Globals.AppSettingsFolder & "lace8update.dat"
+        If e.Error IsNot Nothing OrElse e.Cancelled Then
+            MsgBox(My.Resources.There_was_a_problem_downloading_the_update___)
+            Return
+        End If
         Try
 
             If IO.File.Exists(downloadfile) Then
@@ -69,6 +73,7 @@ Public Class frmUpdate
             End If
         Catch ex As Exception
             MsgBox(My.Resources.There_was_a_problem_downloading_the_update______ & ex.Message)
+            Return
         End Try
         Try
 
