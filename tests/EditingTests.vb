@@ -193,6 +193,15 @@ Public Class EditingTests
             Assert.Equal(oldWidth, other.Width)
             m.cmdUndo.PerformClick()
             Assert.Equal(oldSize, doc.Items.Single(Function(i) i.ID = tally.ID).Size)
+            ' Redone after a later change to the gimp alone, each change is still undone on its own.
+            m.cmdRedo.PerformClick()
+            doc.Items.ForEach(Sub(i) i.Selected = i.ID = gimp.ID)
+            m.sliderPopupChangeSize.Value = 9
+            m.cmdUndo.PerformClick() : m.cmdUndo.PerformClick()
+            m.cmdRedo.PerformClick() : m.cmdRedo.PerformClick()
+            m.cmdUndo.PerformClick()
+            Assert.Equal(7, doc.Items.Single(Function(i) i.ID = gimp.ID).Width)
+            Assert.Equal(7, CInt(doc.Items.Single(Function(i) i.ID = tally.ID).Size))
 
             doc.Items.ForEach(Sub(i) i.Selected = i.ID = gimp.ID)
             m.cmdPopupChangeColour.SelectedColor = Color.Red
@@ -328,6 +337,12 @@ Public Class EditingTests
             m.cmdUndo.PerformClick()
             Assert.Equal(New Point(360, 504), doc.Items.Single(Function(i) i.ID = copy.ID).StartPt)
             Assert.Equal(2, doc.Items.Count)
+            ' Mirrored above, a line this near the top would leave the grid: it stays as it was.
+            Dim high = Add(doc, LaceItemType.LACEITEM_GIMP, 0, 36, 144, 108)
+            doc.Items.ForEach(Sub(i) i.Selected = i Is high)
+            Answering(Sub() m.cmdFlip.PerformClick(), OK(Sub(f) Find(Of CheckBox)(f, "rbAboveLeft").Checked = True))
+            Assert.Equal(3, doc.Items.Count)
+            Assert.Contains(high, doc.Items)
         Finally
             Close(m)
         End Try
@@ -356,6 +371,12 @@ Public Class EditingTests
             Assert.False(turned.DeleteIt)
             m.cmdUndo.PerformClick()
             Assert.Equal(New Point(360, 360), doc.Items.Single().StartPt)
+            ' A quarter turn puts each end on its point, not a unit short of it.
+            Dim wide = Add(doc, LaceItemType.LACEITEM_GIMP, 288, 288, 576, 432)
+            doc.Items.ForEach(Sub(i) i.Selected = i Is wide)
+            Answering(Sub() m.cmdRotate.PerformClick(), OK(Nothing))
+            Assert.Equal(New Point(504, 216), Selected(doc).Single().StartPt)
+            Assert.Equal(New Point(360, 504), Selected(doc).Single().EndPt)
         Finally
             Close(m)
         End Try
@@ -414,6 +435,13 @@ Public Class EditingTests
             ' The middle 60 % of the gap from 360 to 468, rounded.
             Assert.Equal(New Point(382, 360), dashes(0).StartPt)
             Assert.Equal(New Point(446, 360), dashes(0).EndPt)
+            ' A circle gets the chosen number of dots, none on top of another.
+            m.cmdSelectAll.PerformClick()
+            m.cmdDelete.PerformClick()
+            Add(doc, LaceItemType.LACEITEM_SHAPE, 360, 432, 504, 576)
+            m.cmdSelectAll.PerformClick()
+            Answering(Sub() m.cmdToDots.PerformClick(), OK(Sub(f) Find(Of Control)(f, "txtNumDots").Text = "4"))
+            Assert.Equal({New Point(432, 432), New Point(360, 504), New Point(432, 576), New Point(504, 504)}, Dots(doc))
         Finally
             Close(m)
         End Try
@@ -441,6 +469,13 @@ Public Class EditingTests
             Assert.Equal(10, feet.Count)
             Assert.Equal(New Point(360, 324), feet(0))
             Assert.Equal(New Point(396, 396), feet(1))
+            ' On a diagonal one grid step long the feet stand a step either side of its two ends.
+            m.cmdUndo.PerformClick()
+            gimp = doc.Items.Single()
+            gimp.EndPt = New Point(396, 396)
+            m.cmdSelectAll.PerformClick()
+            m.cmdToFootside.PerformClick()
+            Assert.Equal({New Point(385, 334), New Point(370, 421)}, Dots(doc))
         Finally
             Close(m)
         End Try

@@ -303,6 +303,15 @@ Public Class MainWindowTests
             Assert.Equal(GridType.Polar, doc.Grid.Type)
             ' The filled shapes need a square grid, so the ribbon is set again.
             Assert.False(m.cmdFilledShape.Enabled)
+            ' A custom angle beyond the list's 85 degrees is kept, and the dialog opens with it again.
+            For Each angle In {"88", ""}
+                Answering(Sub() m.cmdGridType.PerformClick(), Function(f)
+                    If angle <> "" Then Find(Of CheckBox)(f, "chkUserAngle").Checked = True : Find(Of Control)(f, "txtUserAngle").Text = angle
+                    Return Press(f, "cmdOK")
+                End Function)
+            Next
+            Assert.Equal(GridType.User, doc.Grid.Type)
+            Assert.Equal(88, doc.Grid.Angle)
         Finally
             Close(m)
         End Try

@@ -119,6 +119,26 @@ Public Class UpdateTests
     ' Set for the run of DownloadDecodesTheUpdateFile in a copy of the output folder.
     Private Const InCopy As String = "LACE8_TEST_IN_COPY"
 
+    ' Clicks Download and answers each message box OK until count have shown or the dialog closes;
+    ' gives their texts.
+    Private Shared Function Download(u As frmUpdate, count As Integer) As List(Of String)
+        Dim texts As New List(Of String)
+        u.Show()
+        Answering(Sub()
+                      Find(Of Button)(u, "cmdDownload").PerformClick()
+                      Dim until = Now.AddSeconds(20)
+                      Do While texts.Count < count AndAlso u.DialogResult <> DialogResult.OK AndAlso Now < until
+                          Pump()
+                          System.Threading.Thread.Sleep(20)
+                      Loop
+                  End Sub,
+                  Function(f)
+                      texts.Add(MessageText(f))
+                      Return DialogResult.OK
+                  End Function)
+        Return texts
+    End Function
+
     <Fact>
     Public Sub DownloadDecodesTheUpdateFile()
         ' In the copy the updater is beside the runner, and the download is a program: the updater.
@@ -128,24 +148,17 @@ Public Class UpdateTests
         Dim u As New frmUpdate With {.fmain = m, .currentversion = "8.0.0.0", .newversion = "8.1.0.0", .whatsnew = ""}
         Try
             m.gPrefs.UpdateServer = s.Url
+            ' A failed download, over a file left from before, installs nothing.
+            Directory.CreateDirectory(Globals.AppSettingsFolder)
+            File.WriteAllBytes(Globals.AppSettingsFolder & "lace8update.dat", {1, 2, 3})
+            Using failed As New frmUpdate With {.fmain = m}
+                Assert.Contains(Res.There_was_a_problem_downloading_the_update___, Download(failed, 1).Single())
+            End Using
             Dim plain = If(updater Is Nothing, Enumerable.Range(0, 5000).Select(Function(i) CByte(i Mod 251)).ToArray(), File.ReadAllBytes(updater))
             SyncLock s.Files
                 s.Files("lace8update.dat") = plain.Select(Function(b) b Xor CByte(&HFF)).ToArray()
             End SyncLock
-            u.Show()
-            Dim texts As New List(Of String)
-            Answering(Sub()
-                          Find(Of Button)(u, "cmdDownload").PerformClick()
-                          Dim until = Now.AddSeconds(20)
-                          Do While texts.Count < 2 AndAlso u.DialogResult <> DialogResult.OK AndAlso Now < until
-                              Pump()
-                              System.Threading.Thread.Sleep(20)
-                          Loop
-                      End Sub,
-                      Function(f)
-                          texts.Add(MessageText(f))
-                          Return DialogResult.OK
-                      End Function)
+            Dim texts = Download(u, 2)
             Assert.Equal(plain, File.ReadAllBytes(Globals.AppSettingsFolder & "lace8update.dat"))
             Assert.Contains(Res.Lace8_update_is_ready_to_install__, texts(0))
             If updater IsNot Nothing Then
