@@ -19,7 +19,7 @@ Partial Public Class frmDocument
     Inherits DevComponents.DotNetBar.Office2007Form
 
     ' Document variables (AddCurve, DrawCurve, DocumentChanged and FileName are properties in
-    ' frmDocument.12.vb)
+    ' frmDocument.Declarations.vb)
 
     ''' <summary>
     ''' These fields are WithEvents. Assigning a new object to one moves its Handles-clause handlers
