@@ -494,10 +494,10 @@ Partial Public Class frmDocument
 							' This is half the arc length, not t = 0.5. The two are the same only
 							' on an evenly parameterised curve.
 							DistSoFar = DistSoFar / 2
-							Dim XX As Double = BezPoint(DistSoFar, tmpItem)
-							Dim XXX As Double = Bezier(XX, tmpItem.StartPt.X, tmpItem.CtrlPt1.X, tmpItem.CtrlPt2.X, tmpItem.EndPt.X)
-							Dim XXXX As Double = Bezier(XX, tmpItem.StartPt.Y, tmpItem.CtrlPt1.Y, tmpItem.CtrlPt2.Y, tmpItem.EndPt.Y)
-							screen.GDI_DrawEllipse(canvas, If(tmpItem.GroupID = "", whitesolid, redsolid), New Rectangle(XXX - 4, XXXX - 4, 8, 8), LacePanel.RasterOps.R2_COPYPEN)
+							Dim MidT As Double = BezPoint(DistSoFar, tmpItem)
+							Dim MidX As Double = Bezier(MidT, tmpItem.StartPt.X, tmpItem.CtrlPt1.X, tmpItem.CtrlPt2.X, tmpItem.EndPt.X)
+							Dim MidY As Double = Bezier(MidT, tmpItem.StartPt.Y, tmpItem.CtrlPt1.Y, tmpItem.CtrlPt2.Y, tmpItem.EndPt.Y)
+							screen.GDI_DrawEllipse(canvas, If(tmpItem.GroupID = "", whitesolid, redsolid), New Rectangle(MidX - 4, MidY - 4, 8, 8), LacePanel.RasterOps.R2_COPYPEN)
 						End If
 					End If
 
