@@ -15,8 +15,8 @@ Partial Public Class frmDocument
         Dim f As frmMain = TryCast(ParentForm, frmMain)
         f.ActiveControl = Me
         Dim cp, mp, lp, cpg As Point
-        Dim adgx, adgy As Integer
-        Dim xy3 As Integer
+        Dim halfWidth, itemHeight As Integer
+        Dim side As Integer
 
         If Me.DrawingTwists Then
             SetTwistCursor()
@@ -161,15 +161,15 @@ Partial Public Class frmDocument
             End If
 
 
-            Dim dragged As Single
+            Dim dragX As Single
             Dim dx, dy As Integer
             Dim origwidth, origheight As Integer
-            Dim afvariant As Double
+            Dim aspectRatio As Double
             Dim yx As Single
             Dim cc, cd As Integer
 
-            Dim adcc2 As Single
-            Dim adnnn As Integer
+            Dim rawSize As Single
+            Dim squareSide As Integer
 
             'image adjust
             If Me.DraggingBG Then
@@ -177,9 +177,9 @@ Partial Public Class frmDocument
                     ' The position is the drag-start snapshot in copybackground plus the total pointer
                     ' offset from BGDragPoint. For example, with a start X of 100, BGDragPoint.X of 50
                     ' and mp.X of 70, the new X is 120.
-                    dragged = mp.X - Me.BGDragPoint.X
+                    dragX = mp.X - Me.BGDragPoint.X
                     dy = mp.Y - Me.BGDragPoint.Y
-                    background.position.X = Me.copybackground.position.X + dragged
+                    background.position.X = Me.copybackground.position.X + dragX
                     background.position.Y = Me.copybackground.position.Y + dy
                     Me.DocumentChanged = True
                     Me.screen.Refresh()
@@ -187,7 +187,7 @@ Partial Public Class frmDocument
                     ' This is the height-to-width ratio of the current size, used by the corner
                     ' handles to keep the proportions. For 200 × 100 it is 0.5, so dragging to width
                     ' 300 gives height 150.
-                    afvariant = background.bgsize.Height / background.bgsize.Width
+                    aspectRatio = background.bgsize.Height / background.bgsize.Width
                     Select Case Me.BGClickHandle
 
                         Case 5
@@ -227,7 +227,7 @@ Partial Public Class frmDocument
                             dx = origwidth - cd
                             If (dx > 10) Then
                                 background.bgsize.Width = dx
-                                yx = dx * afvariant
+                                yx = dx * aspectRatio
                                 dy = CInt(Fix(yx + 0.5))
                                 background.position.X = cd
                                 background.bgsize.Height = dy
@@ -238,7 +238,7 @@ Partial Public Class frmDocument
                             dx = CInt(Fix(yx + 0.5))
                             If dx > 10 Then
                                 background.bgsize.Width = dx
-                                yx = dx * afvariant
+                                yx = dx * aspectRatio
                                 dy = CInt(Fix(yx + 0.5))
                                 background.bgsize.Height = dy
                             End If
@@ -247,7 +247,7 @@ Partial Public Class frmDocument
                             dx = origwidth - mp.X
                             If dx > 10 Then
                                 background.bgsize.Width = dx
-                                yx = dx * afvariant
+                                yx = dx * aspectRatio
                                 dy = CInt(Fix(yx + 0.5))
                                 background.position.X = mp.X
                                 background.bgsize.Height = dy
@@ -257,7 +257,7 @@ Partial Public Class frmDocument
                             dy = origheight - mp.Y
                             If dy > 10 Then
                                 background.bgsize.Height = dy
-                                yx = dy / afvariant
+                                yx = dy / aspectRatio
                                 dx = CInt(Fix(yx + 0.5))
                                 background.position.Y = mp.Y
                                 background.bgsize.Width = dx
@@ -395,8 +395,8 @@ Partial Public Class frmDocument
             k = 0
 
             If Me.DrawingActive Or Me.DraggingActive Then
-                adgx = 0
-                adgy = 0
+                halfWidth = 0
+                itemHeight = 0
                 If Not (Me.EditItem Is Nothing) Then
                     If Me.EditItem.Type = LaceItemType.LACEITEM_SUPERCURVE Then
 
@@ -404,8 +404,8 @@ Partial Public Class frmDocument
                         ' Half the width and the full height are used to re-place a shape dragged by
                         ' its start point. For example, with width 40 and DragStart.X 100, a shape
                         ' spans 80 to 120, while a rotated square spans 100 to 140.
-                        adgx = CInt((Me.EditItem.EndPt.X - Me.EditItem.StartPt.X) / 2)
-                        adgy = Me.EditItem.EndPt.Y - Me.EditItem.StartPt.Y
+                        halfWidth = CInt((Me.EditItem.EndPt.X - Me.EditItem.StartPt.X) / 2)
+                        itemHeight = Me.EditItem.EndPt.Y - Me.EditItem.StartPt.Y
                         et.Colour = Me.Colours.Gimp
                     End If
                 End If
@@ -473,8 +473,8 @@ Partial Public Class frmDocument
                         Else
                             et.StartPt = Me.DragStart
                             et.EndPt.X = Me.DragEnd.X
-                            xy3 = Me.DragEnd.X - Me.DragStart.X
-                            et.EndPt.Y = Me.DragStart.Y + xy3
+                            side = Me.DragEnd.X - Me.DragStart.X
+                            et.EndPt.Y = Me.DragStart.Y + side
                         End If
                     Else
                         et.StartPt = Me.DragStart
@@ -508,13 +508,13 @@ Partial Public Class frmDocument
                             If Me.EditItem.Shape = ShapeType.SHAPE_ROTSQUARE Then
                                 et.StartPt.X = Me.DragStart.X
                                 et.StartPt.Y = Me.DragStart.Y
-                                et.EndPt.X = Me.DragStart.X + adgx + adgx
-                                et.EndPt.Y = Me.DragStart.Y + adgy
+                                et.EndPt.X = Me.DragStart.X + halfWidth + halfWidth
+                                et.EndPt.Y = Me.DragStart.Y + itemHeight
                             Else
-                                et.StartPt.X = Me.DragStart.X - adgx
+                                et.StartPt.X = Me.DragStart.X - halfWidth
                                 et.StartPt.Y = Me.DragStart.Y
-                                et.EndPt.X = Me.DragStart.X + adgx
-                                et.EndPt.Y = Me.DragStart.Y + adgy
+                                et.EndPt.X = Me.DragStart.X + halfWidth
+                                et.EndPt.Y = Me.DragStart.Y + itemHeight
                             End If
                         End If
                     End If
@@ -632,15 +632,15 @@ Partial Public Class frmDocument
                                 ' then 20 × 10 / 6 = 33.3, which truncates to 33. The result is
                                 ' clamped to 1–250. A distance of zero leaves DragSize unchanged.
                                 dist2 = CSng(dist2 / 0.75)
-                                Dim adccx As Single
-                                adccx = CSng(Me.screen.GetXF(Me))
-                                adccx = adccx * 6
-                                adcc2 = (dist2 * 10) / adccx
-                                Dim adbq1 As Integer
-                                adbq1 = CInt(Fix(adcc2))
-                                If adbq1 < 1 Then adbq1 = 1
-                                If adbq1 > 250 Then adbq1 = 250
-                                Me.DragSize = adbq1
+                                Dim gridStep As Single
+                                gridStep = CSng(Me.screen.GetXF(Me))
+                                gridStep = gridStep * 6
+                                rawSize = (dist2 * 10) / gridStep
+                                Dim newSize As Integer
+                                newSize = CInt(Fix(rawSize))
+                                If newSize < 1 Then newSize = 1
+                                If newSize > 250 Then newSize = 250
+                                Me.DragSize = newSize
                             End If
                         End If
                         et.Size = Me.DragSize
@@ -659,8 +659,8 @@ Partial Public Class frmDocument
                                     If Me.CurrentTool = ToolType.TOOL_SHAPE OrElse CurrentTool = ToolType.TOOL_FILL Then
                                         et.StartPt = Me.DragStart
                                         et.EndPt.X = Me.DragEnd.X
-                                        adnnn = Me.DragEnd.X - Me.DragStart.X
-                                        et.EndPt.Y = Me.DragStart.Y + adnnn
+                                        squareSide = Me.DragEnd.X - Me.DragStart.X
+                                        et.EndPt.Y = Me.DragStart.Y + squareSide
                                     Else
                                         et.EndPt = Me.DragEnd
                                         et.StartPt = Me.DragStart
@@ -677,13 +677,13 @@ Partial Public Class frmDocument
                             If et.Shape = ShapeType.SHAPE_ROTSQUARE Then
                                 et.StartPt.X = Me.DragStart.X
                                 et.StartPt.Y = Me.DragStart.Y
-                                et.EndPt.X = Me.DragStart.X + adgx + adgx
-                                et.EndPt.Y = Me.DragStart.Y + adgy
+                                et.EndPt.X = Me.DragStart.X + halfWidth + halfWidth
+                                et.EndPt.Y = Me.DragStart.Y + itemHeight
                             Else
-                                et.StartPt.X = Me.DragStart.X - adgx
+                                et.StartPt.X = Me.DragStart.X - halfWidth
                                 et.StartPt.Y = Me.DragStart.Y
-                                et.EndPt.X = Me.DragStart.X + adgx
-                                et.EndPt.Y = Me.DragStart.Y + adgy
+                                et.EndPt.X = Me.DragStart.X + halfWidth
+                                et.EndPt.Y = Me.DragStart.Y + itemHeight
                             End If
                         End If
                     End If
