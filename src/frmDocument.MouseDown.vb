@@ -120,7 +120,7 @@ Partial Public Class frmDocument
                 Dim pscreen As New Point(e.X, e.Y)
 
                 ' Only pscreen is snapped below. This copy keeps the raw click point.
-                Dim pscreenglobalsnapped As New Point(e.X, e.Y)
+                Dim pscreenglobal As New Point(e.X, e.Y)
                 snap.SnapToGrid(Me, pscreen, False)
                 If DebugMode = True Then
                     MsgBox("Snapped Point=" & pscreen.ToString, MsgBoxStyle.OkOnly)
@@ -156,9 +156,9 @@ Partial Public Class frmDocument
                 Else
 
                     screen.ToGlobal(pscreen)
-                    screen.ToGlobal(pscreenglobalsnapped)
+                    screen.ToGlobal(pscreenglobal)
                     ' CurveClick holds the unsnapped global click.
-                    CurveClick = pscreenglobalsnapped
+                    CurveClick = pscreenglobal
 
                     If DebugMode = True Then
                         MsgBox("Global Snapped Point=" & pscreen.ToString, MsgBoxStyle.OkOnly)
@@ -310,7 +310,7 @@ Partial Public Class frmDocument
                                                 If rectSquare.ToRectangle.Contains(New Point(e.X, e.Y)) Then
                                                     SelectedPoint = 4
                                                     ClickedItem = i
-                                                    CurveClick = New Point(pscreenglobalsnapped)
+                                                    CurveClick = New Point(pscreenglobal)
                                                     DragSize = i.Size
                                                 End If
 
@@ -325,11 +325,11 @@ Partial Public Class frmDocument
                                             ' PointOnBez returns -1 when the click is not on the
                                             ' curve. Otherwise CPer keeps where on the gimp it was
                                             ' clicked.
-                                            CPer = screen.PointOnBez(Me, pscreenglobalsnapped, i, 300)
+                                            CPer = screen.PointOnBez(Me, pscreenglobal, i, 300)
                                             If CPer <> -1 Then
                                                 SelectedPoint = 3
                                                 ClickedItem = i
-                                                CurveClick = New Point(pscreenglobalsnapped)
+                                                CurveClick = New Point(pscreenglobal)
                                             End If
                                         End If
                                         If i.Type = LaceItemType.LACEITEM_SUPERCURVE Then
@@ -342,7 +342,7 @@ Partial Public Class frmDocument
 
                                                     ' CheckCurve reports a hit only by setting SelPoint,
                                                     ' which the next line reads.
-                                                    screen.CheckCurve(Me, i, pscreenglobalsnapped, False)
+                                                    screen.CheckCurve(Me, i, pscreenglobal, False)
 
                                                     If SelPoint <> -1 Then
                                                         SelectedPoint = 3
@@ -355,7 +355,7 @@ Partial Public Class frmDocument
                                         ' Shapes, text and super curves have their own hit tests, so
                                         ' their start points are skipped here.
                                         If i.Type <> LaceItemType.LACEITEM_SHAPE AndAlso i.Type <> LaceItemType.LACEITEM_TEXT AndAlso Not i.Type = LaceItemType.LACEITEM_SUPERCURVE Then
-                                            lastdist = screen.dist3(i.StartPt.X, pscreenglobalsnapped.X, i.StartPt.Y, pscreenglobalsnapped.Y, 0, 0)
+                                            lastdist = screen.dist3(i.StartPt.X, pscreenglobal.X, i.StartPt.Y, pscreenglobal.Y, 0, 0)
                                             If lastdist <= lx Then
                                                 If lastdist < dist2 Then
                                                     dist2 = lastdist
@@ -373,7 +373,7 @@ Partial Public Class frmDocument
                                                 screen.ToScreen(Me, j.StartPt, False)
                                                 screen.ToScreen(Me, j.EndPt, False)
                                                 Dim r As TRect = clsLaceItem.GetTextRect(Me, gr, j, "")
-                                                Dim textscreenpoint = New Point(pscreenglobalsnapped)
+                                                Dim textscreenpoint = New Point(pscreenglobal)
                                                 screen.ToScreen(Me, textscreenpoint, False)
                                                 If r.ToRectangle.Contains(textscreenpoint) Then
                                                     ' dist2 = 0 means no later start or end point hit
@@ -397,7 +397,7 @@ Partial Public Class frmDocument
                                                 screen.ToScreen(Me, j.StartPt, False)
                                                 screen.ToScreen(Me, j.EndPt, False)
                                                 Dim r As TRect = New TRect(j.StartPt, j.EndPt)
-                                                Dim pointscreenpoint = New Point(pscreenglobalsnapped)
+                                                Dim pointscreenpoint = New Point(pscreenglobal)
                                                 screen.ToScreen(Me, pointscreenpoint, False)
                                                 ' Corner codes are 1 at StartPt, 2 at (EndPt.X,
                                                 ' StartPt.Y), 3 at (StartPt.X, EndPt.Y), 4 at EndPt
@@ -443,7 +443,7 @@ Partial Public Class frmDocument
                                                 OrElse i.Type = LaceItemType.LACEITEM_FAN _
                                                 OrElse i.Type = LaceItemType.LACEITEM_SHAPE _
                                             Then
-                                                lastdist = screen.dist3(i.EndPt.X, pscreenglobalsnapped.X, i.EndPt.Y, pscreenglobalsnapped.Y, 0, 0)
+                                                lastdist = screen.dist3(i.EndPt.X, pscreenglobal.X, i.EndPt.Y, pscreenglobal.Y, 0, 0)
                                                 If lastdist <= lx Then
                                                     If lastdist < dist2 Then
                                                         dist2 = lastdist
@@ -457,14 +457,14 @@ Partial Public Class frmDocument
                                         If CurrentTool = ToolType.TOOL_POINTER Then
                                             If i.Type = LaceItemType.LACEITEM_SHAPE Then
                                                 If i.Shape = ShapeType.SHAPE_ROTSQUARE Then
-                                                    lastdist = screen.dist3(i.StartPt.X, pscreenglobalsnapped.X, i.StartPt.Y, pscreenglobalsnapped.Y, 0, 0)
+                                                    lastdist = screen.dist3(i.StartPt.X, pscreenglobal.X, i.StartPt.Y, pscreenglobal.Y, 0, 0)
                                                 Else
 
 
                                                     ' Shapes other than the rotated square are grabbed
                                                     ' at the middle of their top edge. Start (10, 20)
                                                     ' and End (50, 60) give (30, 20).
-                                                    lastdist = screen.dist3(CInt((i.StartPt.X + i.EndPt.X) / 2), pscreenglobalsnapped.X, i.StartPt.Y, pscreenglobalsnapped.Y, 0, 0)
+                                                    lastdist = screen.dist3(CInt((i.StartPt.X + i.EndPt.X) / 2), pscreenglobal.X, i.StartPt.Y, pscreenglobal.Y, 0, 0)
                                                 End If
                                                 If lastdist <= lx Then
 
