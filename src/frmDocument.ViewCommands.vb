@@ -518,36 +518,35 @@ Partial Public Class frmDocument
 	''' first chord spans 0 to 0.05.
 	''' </summary>
 	Public Function BezLength(ByVal Item As clsLaceItem) As Double
-		Dim larea As Double
+		Dim chord As Double
 		Dim DistSoFar As Double = 0
 		Dim XC As Double = Item.StartPt.X
-		' XP holds the previous sample's Y throughout.
-		Dim XP As Double = Item.StartPt.Y
+		Dim YC As Double = Item.StartPt.Y
 		Dim XT, YT, XN, YN As Double
 		For t = 0.05 To 1 Step 1 / 300
 			XT = Bezier(t, Item.StartPt.X, Item.CtrlPt1.X, Item.CtrlPt2.X, Item.EndPt.X)
 			YT = Bezier(t, Item.StartPt.Y, Item.CtrlPt1.Y, Item.CtrlPt2.Y, Item.EndPt.Y)
 			XN = XT - XC
-			YN = YT - XP
+			YN = YT - YC
 			If XN = 0 AndAlso YN = 0 Then
-				larea = 0
+				chord = 0
 			Else
-				larea = Math.Sqrt((XN * XN) + (YN * YN))
+				chord = Math.Sqrt((XN * XN) + (YN * YN))
 			End If
-			DistSoFar += larea
-			XC = XT : XP = YT
+			DistSoFar += chord
+			XC = XT : YC = YT
 		Next
 		' This closes the gap to EndPt, because the floating-point step may not land exactly on t
 		' = 1.
 		XT = Item.EndPt.X : YT = Item.EndPt.Y
 		XN = XT - XC
-		YN = YT - XP
+		YN = YT - YC
 		If XN = 0 AndAlso YN = 0 Then
-			larea = 0
+			chord = 0
 		Else
-			larea = Math.Sqrt((XN * XN) + (YN * YN))
+			chord = Math.Sqrt((XN * XN) + (YN * YN))
 		End If
-		DistSoFar += larea
+		DistSoFar += chord
 		Return DistSoFar
 	End Function
 
@@ -656,24 +655,24 @@ Partial Public Class frmDocument
 	''' length. BezLength samples differently, so pairing the two is approximate.
 	''' </summary>
 	Public Function BezPoint(ByVal ReqLength As Double, ByVal Item As clsLaceItem) As Double
-		Dim larea As Double
+		Dim chord As Double
 		Dim DistSoFar As Double = 0
 		Dim XC As Double = Item.StartPt.X
-		Dim XP As Double = Item.StartPt.Y
+		Dim YC As Double = Item.StartPt.Y
 		Dim XT, YT, XN, YN As Double
 		For t = 0 To 1 Step 1 / 500
 			XT = Bezier(t, Item.StartPt.X, Item.CtrlPt1.X, Item.CtrlPt2.X, Item.EndPt.X)
 			YT = Bezier(t, Item.StartPt.Y, Item.CtrlPt1.Y, Item.CtrlPt2.Y, Item.EndPt.Y)
 			XN = XT - XC
-			YN = YT - XP
+			YN = YT - YC
 			If XN = 0 AndAlso YN = 0 Then
-				larea = 0
+				chord = 0
 			Else
-				larea = Math.Sqrt((XN * XN) + (YN * YN))
+				chord = Math.Sqrt((XN * XN) + (YN * YN))
 			End If
-			DistSoFar += larea
+			DistSoFar += chord
 			If DistSoFar >= ReqLength Then Return t
-			XC = XT : XP = YT
+			XC = XT : YC = YT
 		Next
 		Return 1
 	End Function
@@ -791,7 +790,7 @@ Partial Public Class frmDocument
 		screen.Refresh()
 	End Sub
 
-	Private Sub CommandTooFreehandFilll_Executed(sender As Object, e As EventArgs) Handles CommandToolFreehandFill.Executed
+	Private Sub CommandToolFreehandFill_Executed(sender As Object, e As EventArgs) Handles CommandToolFreehandFill.Executed
 		CurrentTool = modEnums.ToolType.TOOL_FREEFILL
 		screen.Refresh()
 	End Sub
