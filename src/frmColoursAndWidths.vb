@@ -10,7 +10,7 @@ Public Class frmColoursAndWidths
     ''' <summary>
     ''' doc must be set before the form is shown, because every field is read from it here.
     ''' </summary>
-    Private Sub frmLayers_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frmColoursAndWidths_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         colDot.SelectedColor = doc.Colours.Dot
         colGimp.SelectedColor = doc.Colours.Gimp
         colCurvedGimp.SelectedColor = doc.Colours.CurvedGimp

@@ -4,7 +4,7 @@ Public Class frmExportToBitmap
     Public IsEPS As Boolean = False
 
 
-    Private Sub ExportToPDF_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frmExportToBitmap_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         SliderResolution.Value = g_Resolution
         rbChooseByThread.Checked = g_ExportByThread
         rbChooseByGrid.Checked = Not g_ExportByThread

@@ -75,7 +75,7 @@ Public Class frmGuidelines
         doc.screen.Refresh()
     End Sub
 
-    Private Sub lvThreads_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) _
+    Private Sub lvGuidelines_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) _
      Handles lvGuidelines.SelectedIndexChanged
         cmdDelete.Enabled = (lvGuidelines.SelectedItems.Count > 0)
         If lvGuidelines.SelectedIndices.Count = 0 Then Exit Sub

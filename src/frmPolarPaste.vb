@@ -5,7 +5,7 @@ Public Class frmPolarPaste
     ''' <summary>
     ''' Set selAngle and selRadial before showing; Load copies them in.
     ''' </summary>
-    Private Sub frmDotDash_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmPolarPaste_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         dblAngle.Value = selAngle
         dblOffset.Value = selRadial
     End Sub

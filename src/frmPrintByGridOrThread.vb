@@ -11,7 +11,7 @@ Public Class frmPrintByGridOrThread
 
     End Sub
 
-    Private Sub ExportToPDF_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frmPrintByGridOrThread_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' A value set before showing overrides the designer default.
         rbChooseByThread.Checked = g_ExportByThread
         rbChooseByGrid.Checked = Not g_ExportByThread

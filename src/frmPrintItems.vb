@@ -7,7 +7,7 @@ Public Class frmPrintItems
 	''' Fills the checkboxes from doc, so doc must be set before the form is shown. Checkboxes are
 	''' found by name, so a renamed one is skipped without error.
 	''' </summary>
-	Private Sub frmLayers_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+	Private Sub frmPrintItems_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
     Dim lngIndex As Integer
 
     ' Indexes 0 to 19 must match the names chkLayer0 to chkLayer19 and the layer arrays in

@@ -6,7 +6,7 @@ Public Class frmRotate
     ''' </summary>
     Public selAngle As Double
     Public selLeaveOriginal As Boolean
-    Private Sub frmDotDash_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub frmRotate_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
 
     End Sub
 

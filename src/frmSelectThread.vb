@@ -11,7 +11,7 @@ Public Class frmSelectThread
     Public SelectedThread As Thread
     Dim ThreadList As New List(Of Thread)
 
-    Private Sub ExportToPDF_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmSelectThread_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
         ShowThreads()
     End Sub
 

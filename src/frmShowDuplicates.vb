@@ -3,7 +3,7 @@ Public Class frmShowDuplicates
     ''' <summary>
     ''' The caller sets seldistance before showing; the editor keeps it within 0 to 20.
     ''' </summary>
-    Private Sub frmDotDash_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub frmShowDuplicates_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         Me.txtDistance.Value = Me.seldistance
     End Sub
 

@@ -9,7 +9,7 @@ Public Class frmUpdate
     ''' Must be set before the download starts: its gPrefs.UpdateServer names the server.
     ''' </summary>
     Public fmain As frmMain
-    Private Sub frmDotDash_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub frmUpdate_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
 
         lblCurrentVersion.Text = currentversion
         lblNewVersion.Text = newversion
