@@ -28,12 +28,12 @@ Public Class frmUpdate
         Dim downloadfile As String = Globals.AppSettingsFolder & "lace8update.dat"
 
 
-        Dim tmp As System.Net.WebClient
-        tmp = New System.Net.WebClient
-        AddHandler tmp.DownloadProgressChanged, AddressOf client_ProgressChanged
-        AddHandler tmp.DownloadFileCompleted, AddressOf client_DownloadCompleted
+        Dim client As System.Net.WebClient
+        client = New System.Net.WebClient
+        AddHandler client.DownloadProgressChanged, AddressOf client_ProgressChanged
+        AddHandler client.DownloadFileCompleted, AddressOf client_DownloadCompleted
 
-        tmp.DownloadFileAsync(New Uri(fmain.gPrefs.UpdateServer & "lace8update.dat"), downloadfile)
+        client.DownloadFileAsync(New Uri(fmain.gPrefs.UpdateServer & "lace8update.dat"), downloadfile)
         cmdDownload.Text = My.Resources.Download_in_Progress__
         cmdDownload.Enabled = False
     End Sub
@@ -56,9 +56,9 @@ Public Class frmUpdate
 
             If IO.File.Exists(downloadfile) Then
                 Dim FileStreamIn As New System.IO.FileStream(downloadfile, IO.FileMode.Open)
-                Dim LArray As New System.IO.BinaryReader(FileStreamIn)
+                Dim reader As New System.IO.BinaryReader(FileStreamIn)
                 Dim ByteArray() As Byte
-                ByteArray = LArray.ReadBytes(FileStreamIn.Length)
+                ByteArray = reader.ReadBytes(FileStreamIn.Length)
                 FileStreamIn.Close()
                 For i As Integer = 0 To ByteArray.Length - 1
                     ByteArray(i) = ByteArray(i) Xor &HFF
