@@ -188,27 +188,27 @@ Partial Public Class frmDocument
                 Else
                     ' The curve length is divided by NumOfDots - 1 gaps, since an open curve has
                     ' dots at both ends.
-                    Dim BezignLen As Double
-                    BezignLen = BezLength(EditItem)
-                    BezignLen = BezignLen / (NumOfDots - 1)
+                    Dim GapLength As Double
+                    GapLength = BezLength(EditItem)
+                    GapLength = GapLength / (NumOfDots - 1)
 
                     Dim BezPos As Integer
                     Dim d, d3 As clsLaceItem
                     Dim FirstDot As Boolean = True
-                    Dim midPt As Double
+                    Dim BezT As Double
                     For BezPos = 0 To NumOfDots - 1
 
                         ' BezPoint converts a distance along the curve into the position that
                         ' CalcBezierPoint takes, which makes the gaps equal in length rather than
                         ' equal in curve parameter.
-                        midPt = BezPoint(BezignLen * BezPos, EditItem)
+                        BezT = BezPoint(GapLength * BezPos, EditItem)
                         d = New clsLaceItem(GUID)
                         GUID = GUID + 1
                         d.Type = LaceItemType.LACEITEM_DOT
                         d.Colour = Colours.Dot
                         d.Layer = EditItem.Layer
                         d.Width = 1
-                        d.StartPt = CalcBezierPoint(midPt, EditItem)
+                        d.StartPt = CalcBezierPoint(BezT, EditItem)
                         d.EndPt = d.StartPt
                         Items.Add(d)
                         SaveUndo(d, UndoType.UNDO_ADD, FirstItem)
@@ -225,10 +225,10 @@ Partial Public Class frmDocument
                                 d3.Selected = False
                                 ' Dash ends are measured by distance along the curve, 0.2 of a gap
                                 ' inside each neighbouring dot.
-                                midPt = BezPoint((BezignLen * (BezPos - 1)) + (BezignLen * 0.2), EditItem)
-                                d3.StartPt = CalcBezierPoint(midPt, EditItem)
-                                midPt = BezPoint(BezignLen * BezPos - (BezignLen * 0.2), EditItem)
-                                d3.EndPt = CalcBezierPoint(midPt, EditItem)
+                                BezT = BezPoint((GapLength * (BezPos - 1)) + (GapLength * 0.2), EditItem)
+                                d3.StartPt = CalcBezierPoint(BezT, EditItem)
+                                BezT = BezPoint(GapLength * BezPos - (GapLength * 0.2), EditItem)
+                                d3.EndPt = CalcBezierPoint(BezT, EditItem)
                                 Items.Add(d3)
                                 SaveUndo(d3, UndoType.UNDO_ADD, FirstItem)
                                 FirstDot = False
@@ -307,7 +307,7 @@ Partial Public Class frmDocument
                     Dim CircPos As Double
                     Dim ndot As clsLaceItem
                     Dim d3 As clsLaceItem
-                    Dim drawcircdist As Double
+                    Dim OutlineAngle As Double
                     Dim d4 As clsLaceItem
                     Dim e As Integer
 
@@ -321,8 +321,8 @@ Partial Public Class frmDocument
                         ' CirclePoint turns a distance along the outline into an angle. The offset
                         ' angle is added afterwards, so it shifts the dots without changing their
                         ' spacing.
-                        drawcircdist = CirclePoint(circum * e, EditItem)
-                        CircPos = drawcircdist + offang
+                        OutlineAngle = CirclePoint(circum * e, EditItem)
+                        CircPos = OutlineAngle + offang
                         ndot.StartPt.X = cX + (cXs * Math.Sin(CircPos + PI))
                         ndot.StartPt.Y = cY + (cYS * Math.Cos(CircPos + PI))
                         ndot.EndPt = ndot.StartPt
@@ -339,13 +339,13 @@ Partial Public Class frmDocument
                                 d3.Type = LaceItemType.LACEITEM_GIMP
                                 d3.Layer = EditItem.Layer
                                 d3.Selected = False
-                                drawcircdist = CirclePoint(circum * (e - 1) + (circum * 0.2), EditItem)
-                                CircPos = drawcircdist + offang
+                                OutlineAngle = CirclePoint(circum * (e - 1) + (circum * 0.2), EditItem)
+                                CircPos = OutlineAngle + offang
                                 d3.StartPt.X = (cX + (cXs * Math.Sin(CircPos + PI)))
                                 d3.StartPt.Y = (cY + (cYS * Math.Cos(CircPos + PI)))
                                 'End point is 0.2 x spacing before the current dot
-                                drawcircdist = CirclePoint(circum * e - (circum * 0.2), EditItem)
-                                CircPos = drawcircdist + offang
+                                OutlineAngle = CirclePoint(circum * e - (circum * 0.2), EditItem)
+                                CircPos = OutlineAngle + offang
                                 d3.EndPt.X = (cX + (cXs * Math.Sin(CircPos + PI)))
                                 d3.EndPt.Y = (cY + (cYS * Math.Cos(CircPos + PI)))
                                 Items.Add(d3)
@@ -369,13 +369,13 @@ Partial Public Class frmDocument
                         ' After the loop e equals NumOfDots, so this closing dash starts 0.2 of a
                         ' spacing past the last dot and ends 0.2 of a spacing short of one full
                         ' circumference. That joins the last dot back to the first.
-                        drawcircdist = CirclePoint(circum * (e - 1) + (circum * 0.2), EditItem)
-                        CircPos = drawcircdist + offang
+                        OutlineAngle = CirclePoint(circum * (e - 1) + (circum * 0.2), EditItem)
+                        CircPos = OutlineAngle + offang
                         d4.StartPt.X = (cX + (cXs * Math.Sin(CircPos + PI)))
                         d4.StartPt.Y = (cY + (cYS * Math.Cos(CircPos + PI)))
                         'End point is 0.2 x spacing before the current dot
-                        drawcircdist = CirclePoint(circum * NumOfDots - (circum * 0.2), EditItem)
-                        CircPos = drawcircdist + offang
+                        OutlineAngle = CirclePoint(circum * NumOfDots - (circum * 0.2), EditItem)
+                        CircPos = OutlineAngle + offang
                         d4.EndPt.X = (cX + (cXs * Math.Sin(CircPos + PI)))
                         d4.EndPt.Y = (cY + (cYS * Math.Cos(CircPos + PI)))
                         Items.Add(d4)
@@ -461,19 +461,19 @@ Partial Public Class frmDocument
                     BezLen = BezLen / (NumOfDots - 1)
 
                     Dim BezPos As Integer
-                    Dim midPt As Double
+                    Dim BezT As Double
                     Dim d4, d5 As clsLaceItem
                     Dim FirstDot As Boolean = True
                     For BezPos = 0 To NumOfDots - 1
 
-                        midPt = BezPoint(BezLen * BezPos, d3)
+                        BezT = BezPoint(BezLen * BezPos, d3)
                         d4 = New clsLaceItem(GUID)
                         GUID = GUID + 1
                         d4.Type = LaceItemType.LACEITEM_DOT
                         d4.Colour = Colours.Dot
                         d4.Layer = d3.Layer
                         d4.Width = 1
-                        d4.StartPt = CalcBezierPoint(midPt, d3)
+                        d4.StartPt = CalcBezierPoint(BezT, d3)
                         d4.EndPt = d4.StartPt
                         Items.Add(d4)
                         SaveUndo(d4, UndoType.UNDO_ADD, FirstItem)
@@ -488,10 +488,10 @@ Partial Public Class frmDocument
                                 d5.Type = LaceItemType.LACEITEM_GIMP
                                 d5.Layer = d3.Layer
                                 d5.Selected = False
-                                midPt = BezPoint((BezLen * (BezPos - 1)) + (BezLen * 0.2), d3)
-                                d5.StartPt = CalcBezierPoint(midPt, d3)
-                                midPt = BezPoint(BezLen * BezPos - (BezLen * 0.2), d3)
-                                d5.EndPt = CalcBezierPoint(midPt, d3)
+                                BezT = BezPoint((BezLen * (BezPos - 1)) + (BezLen * 0.2), d3)
+                                d5.StartPt = CalcBezierPoint(BezT, d3)
+                                BezT = BezPoint(BezLen * BezPos - (BezLen * 0.2), d3)
+                                d5.EndPt = CalcBezierPoint(BezT, d3)
                                 Items.Add(d5)
                                 SaveUndo(d5, UndoType.UNDO_ADD, FirstItem)
                                 FirstDot = False
@@ -674,10 +674,10 @@ Partial Public Class frmDocument
 
         Else
             'calc distance between points and evenly space them
-            Dim BezignLen As Double
+            Dim GapLength As Double
             ' Even spacing divides the sampled curve's chord length into NumOfDots - 1 equal gaps.
-            BezignLen = CurveLength()
-            BezignLen = BezignLen / (NumOfDots - 1)
+            GapLength = CurveLength()
+            GapLength = GapLength / (NumOfDots - 1)
 
             Dim BezPos As Integer
             Dim d3 As clsLaceItem
@@ -690,7 +690,7 @@ Partial Public Class frmDocument
                 ndot.Colour = Colours.Dot
                 ndot.Layer = Item.Layer
                 ndot.Width = 1
-                ndot.StartPt = CurveLengthPoint(BezignLen * BezPos)
+                ndot.StartPt = CurveLengthPoint(GapLength * BezPos)
                 ndot.EndPt = ndot.StartPt
                 Items.Add(ndot)
                 SaveUndo(ndot, UndoType.UNDO_ADD, FirstItem)
@@ -705,8 +705,8 @@ Partial Public Class frmDocument
                         d3.Type = LaceItemType.LACEITEM_GIMP
                         d3.Layer = Item.Layer
                         d3.Selected = False
-                        d3.StartPt = CurveLengthPoint((BezignLen * (BezPos - 1)) + (BezignLen * 0.2))
-                        d3.EndPt = CurveLengthPoint(BezignLen * BezPos - (BezignLen * 0.2))
+                        d3.StartPt = CurveLengthPoint((GapLength * (BezPos - 1)) + (GapLength * 0.2))
+                        d3.EndPt = CurveLengthPoint(GapLength * BezPos - (GapLength * 0.2))
                         Items.Add(d3)
                         SaveUndo(d3, UndoType.UNDO_ADD, FirstItem)
                         FirstItem = False
@@ -751,13 +751,13 @@ Partial Public Class frmDocument
 
         ' The default dot count comes from the curve length divided by six times GetYF. The user
         ' may override it only when KeepLine is set.
-        Dim FootDotDistancein As Integer = totalLength / (screen.GetYF(Me) * 6)
+        Dim NumFootDots As Integer = totalLength / (screen.GetYF(Me) * 6)
 
         Dim FootLineDist As Integer = screen.GetXF(Me)
         If KeepLine Then
             Dim preferences As New frmTrailOptions
             preferences.selDistanceFromLine = screen.GetXF(Me)
-            preferences.selNumOfDots = FootDotDistancein
+            preferences.selNumOfDots = NumFootDots
             If preferences.ShowDialog() = DialogResult.Cancel Then
                 Exit Sub
             End If
@@ -766,25 +766,25 @@ Partial Public Class frmDocument
             ' is used for spacing.
             If FootLineDist < 1 Then FootLineDist = 1
             If FootLineDist > 20 Then FootLineDist = 20
-            FootDotDistancein = preferences.selNumOfDots
-            If FootDotDistancein < 1 Then FootDotDistancein = 1
+            NumFootDots = preferences.selNumOfDots
+            If NumFootDots < 1 Then NumFootDots = 1
         End If
 
         ' From here totalLength holds the length of one segment. Dot k sits beside the curve point
         ' at k segment lengths, so no dot is placed at the far end of the curve.
-        totalLength /= FootDotDistancein
+        totalLength /= NumFootDots
 
         Dim FirstDot As Boolean = False
-        Dim leftside As Integer
-        For leftside = 0 To FootDotDistancein - 1
+        Dim DotIndex As Integer
+        For DotIndex = 0 To NumFootDots - 1
 
             ' The next curve point, one segment further on, gives only the local direction. At the
             ' last dot CurveLengthPoint stops at the end of the curve.
-            Dim linePoint As ilsPoint = New ilsPoint(CurveLengthPoint(totalLength * leftside))
+            Dim linePoint As ilsPoint = New ilsPoint(CurveLengthPoint(totalLength * DotIndex))
             Dim ix As Double = linePoint.X
             Dim iy As Double = linePoint.Y
 
-            linePoint = New ilsPoint(CurveLengthPoint(totalLength * (leftside + 1)))
+            linePoint = New ilsPoint(CurveLengthPoint(totalLength * (DotIndex + 1)))
             Dim nx As Double = linePoint.X
             Dim ny As Double = linePoint.Y
             Dim nnx As Double
@@ -857,7 +857,7 @@ Partial Public Class frmDocument
             FirstItem = False
 
 
-        Next leftside
+        Next DotIndex
         ' Without KeepLine no dialog appears, so the default distance and count are used.
         If Not KeepLine Then
             SaveUndo(Item, UndoType.UNDO_DELETE, FirstItem)
