@@ -458,20 +458,20 @@ Partial Public Class frmDocument
         Dim i As Integer
         ' The snapshot uses up a counter value. It is needed because Elements is cleared before
         ' the list is rebuilt.
-        Dim insauve As New clsLaceItem(Me.GUID)
+        Dim snapshot As New clsLaceItem(Me.GUID)
         Me.GUID += 1
-        insauve.CopyItem(Item)
+        snapshot.CopyItem(Item)
         Item.Elements.Clear()
         Dim AddedElements As Integer = 0
         ' Rebuild the list without index SelPoint. With 6 elements and SelPoint 2, elements 0, 1,
         ' 3, 4 and 5 remain. An index outside 0..Count-1 removes nothing but still returns True.
-        For i = 0 To insauve.Elements.Count - 1
+        For i = 0 To snapshot.Elements.Count - 1
             If Not i = SelPoint Then
-                Item.Elements.Add(New ilsPoint(insauve.Elements(i)))
+                Item.Elements.Add(New ilsPoint(snapshot.Elements(i)))
                 AddedElements += 1
             End If
         Next
-        insauve = Nothing
+        snapshot = Nothing
         Return True
     End Function
 

@@ -823,10 +823,10 @@ Partial Public Class frmDocument
         If Item.Type = modEnums.LaceItemType.LACEITEM_SUPERCURVE Then
             Dim pt As ilsPoint
             For Each pt In Item.Elements
-                Dim polar As Point
-                polar = ProcessLoadedPoint(pt.Point, GridType, Corner)
-                pt.x = polar.X
-                pt.y = polar.Y
+                Dim converted As Point
+                converted = ProcessLoadedPoint(pt.Point, GridType, Corner)
+                pt.x = converted.X
+                pt.y = converted.Y
             Next
         Else
             Item.StartPt = ProcessLoadedPoint(Item.StartPt, GridType, Corner)

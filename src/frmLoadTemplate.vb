@@ -5,7 +5,7 @@ Public Class frmLoadTemplate
     Public mdi As frmMain
     Public SelectedTemplate As String = ""
     Dim TemplateItems As New List(Of clsLaceItem)
-    Dim rs As Dictionary(Of String, String)
+    Dim templates As Dictionary(Of String, String)
     Dim content As clsLace8Design
 
     Private Sub frmLoadTemplate_Load(sender As Object, e As EventArgs) Handles MyBase.Load
@@ -43,8 +43,8 @@ Public Class frmLoadTemplate
     End Function
 
     Private Sub loadTemplates()
-        rs = GetMyResourcesDictionary()
-        For Each aa As KeyValuePair(Of String, String) In rs
+        templates = GetMyResourcesDictionary()
+        For Each aa As KeyValuePair(Of String, String) In templates
             ListViewTemplates.Items.Add(aa.Key.ToString)
         Next
     End Sub
@@ -54,7 +54,7 @@ Public Class frmLoadTemplate
         ' Cleared first so a template from an earlier selection is never kept when nothing
         ' matches.
         content = Nothing
-        For Each ss As KeyValuePair(Of String, String) In rs
+        For Each ss As KeyValuePair(Of String, String) In templates
             ' Items are matched by their displayed text because the list is sorted and its order
             ' need not follow the dictionary's.
             If ss.Key = ListViewTemplates.SelectedItems(0).Text Then
