@@ -46,8 +46,7 @@ Public Class MotifCollection
                     If fi.Length > 0 Then
                         Dim x = New XmlSerializer(GetType(MotifCollection))
                         Using sr = New StreamReader(FName)
-                            Dim l = CType(x.Deserialize(sr), MotifCollection)
-                            Return l
+                            Return CType(x.Deserialize(sr), MotifCollection)
                         End Using
                     End If
                 End If

@@ -317,18 +317,15 @@ Public Class clsLaceItem
         ' When printing, everything is shifted by the global print offset. Smooth curves shift
         ' their Elements because those define the curve.
         If doc.PrintingActive Then
-            Dim posx As Integer = 0
-            Dim posy As Integer = 0
-
             If DrawingItem.Type = LaceItemType.LACEITEM_SUPERCURVE Then
                 For Each pt In DrawingItem.Elements
-                    pt.Offset(-1 * doc.GlobalPrintXOff + posx, -1 * doc.GlobalPrintYOff + posy)
+                    pt.Offset(-1 * doc.GlobalPrintXOff, -1 * doc.GlobalPrintYOff)
                 Next
             Else
-                DrawingItem.StartPt.Offset(-1 * doc.GlobalPrintXOff + posx, -1 * doc.GlobalPrintYOff + posy)
-                DrawingItem.EndPt.Offset(-1 * doc.GlobalPrintXOff + posx, -1 * doc.GlobalPrintYOff + posy)
-                DrawingItem.CtrlPt1.Offset(-1 * doc.GlobalPrintXOff + posx, -1 * doc.GlobalPrintYOff + posy)
-                DrawingItem.CtrlPt2.Offset(-1 * doc.GlobalPrintXOff + posx, -1 * doc.GlobalPrintYOff + posy)
+                DrawingItem.StartPt.Offset(-1 * doc.GlobalPrintXOff, -1 * doc.GlobalPrintYOff)
+                DrawingItem.EndPt.Offset(-1 * doc.GlobalPrintXOff, -1 * doc.GlobalPrintYOff)
+                DrawingItem.CtrlPt1.Offset(-1 * doc.GlobalPrintXOff, -1 * doc.GlobalPrintYOff)
+                DrawingItem.CtrlPt2.Offset(-1 * doc.GlobalPrintXOff, -1 * doc.GlobalPrintYOff)
             End If
 
         End If

@@ -290,30 +290,25 @@ Partial Public Class frmDocument
     ''' </summary>
     Public Sub SetTwistCursor()
         If DrawingTwists > 0 Then
-            Dim S As Cursor = ColorCursor.LoadCursor(100 + DrawingTwists)
-            Me.Cursor = S
+            Me.Cursor = ColorCursor.LoadCursor(100 + DrawingTwists)
         End If
         If DrawingTwists < 0 Then
-            Dim S As Cursor = ColorCursor.LoadCursor(105)
-            Me.Cursor = S
+            Me.Cursor = ColorCursor.LoadCursor(105)
         End If
     End Sub
     Public Sub SetPasteCursor()
         If Pasting Then
-            Dim S As Cursor = ColorCursor.LoadCursor(106)
-            Me.Cursor = S
+            Me.Cursor = ColorCursor.LoadCursor(106)
         End If
     End Sub
     Public Sub SetRotateCursor()
         If turning Then
-            Dim S As Cursor = ColorCursor.LoadCursor(107)
-            Me.Cursor = S
+            Me.Cursor = ColorCursor.LoadCursor(107)
         End If
     End Sub
     Public Sub SetMotifCursor()
         If Motifing Then
-            Dim S As Cursor = ColorCursor.LoadCursor(108)
-            Me.Cursor = S
+            Me.Cursor = ColorCursor.LoadCursor(108)
         End If
     End Sub
 
@@ -623,7 +618,7 @@ Partial Public Class frmDocument
                 For J = 0 To nsides - 1
                     ' The angle is in degrees, and the -90 puts vertex 0 straight up because
                     ' screen Y grows downward.
-                    Dim theta As Single = (CInt(J) * (360 / nsides) + Item.Angle -
+                    Dim theta As Single = (J * (360 / nsides) + Item.Angle -
                       90) * Math.PI / 180.0
 
                     ' Even-numbered vertices are pulled in by Item.Size percent. Size 0 gives a
@@ -659,7 +654,7 @@ Partial Public Class frmDocument
                 Dim Pt() As Point = New Point(nsides - 1) {}
 
                 For J = 0 To nsides - 1
-                    Dim theta As Single = (CInt(J) * (360 / nsides) + Item.Angle -
+                    Dim theta As Single = (J * (360 / nsides) + Item.Angle -
                      90) * Math.PI / 180.0
 
                     ' With five sides, vertices 0, 2 and 4 are pulled in, so the neighbours 4 and
@@ -696,7 +691,7 @@ Partial Public Class frmDocument
                 Dim nsides As Integer = 3
                 Dim Pt() As Point = New Point(nsides - 1) {}
                 For J = 0 To nsides - 1
-                    Dim theta As Single = (CInt(J) * (360 / nsides) + Item.Angle -
+                    Dim theta As Single = (J * (360 / nsides) + Item.Angle -
                      90) * Math.PI / 180.0
 
                     If J Mod 2 <> 0 Then
@@ -735,7 +730,7 @@ Partial Public Class frmDocument
                 Dim Pt() As Point = New Point(nsides - 1) {}
                 For J = 0 To nsides - 1
                     ' There is no -90 here, so vertex 0 lies to the right of the centre.
-                    Dim theta As Single = (CInt(J) * (360 / nsides) + Item.Angle) * Math.PI /
+                    Dim theta As Single = (J * (360 / nsides) + Item.Angle) * Math.PI /
                   180.0
 
                     ' Odd vertices are the tips, and Size sets how far in the even, inner vertices

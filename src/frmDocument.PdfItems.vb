@@ -568,7 +568,7 @@ Partial Public Class frmDocument
                     If yf <> yi Then
                         If xf <> xi Then
                             nt = (xi - xf) / (yf - yi)
-                            nt = CDbl(System.Math.Atan(nt))
+                            nt = System.Math.Atan(nt)
                             nt = System.Math.Cos(nt)
                             xdiff = Twistlength * nt * 6
 

@@ -203,7 +203,7 @@ Partial Public Class frmDocument
         If Item.StartPt <> Item.EndPt Then
             ' aw grows by half a unit per size step: Size 1 gives 1 and Size 3 gives 2.
             Dim aw As Single = ( _
-                    CSng((CSng(Item.Size) - 1) / 2) + 1)
+                    (CSng(Item.Size) - 1) / 2 + 1)
             Dim awm As Single = aw * screen.GetXF(Me) * 6 / 5
             awm = ScalePDFValue(awm)
             ' Direction comes from the unscaled item points and points from the end back to the
@@ -415,8 +415,8 @@ Partial Public Class frmDocument
             b = Blend(k, t, u, v)
             ' Each control point is weighted by its blend value at v. Inside the knot range the
             ' weights at one v add up to 1.
-            sumx = sumx + Double.Parse(CStr(AddCurve(k).X)) * b
-            sumy = sumy + Double.Parse(CStr(AddCurve(k).Y)) * b
+            sumx = sumx + AddCurve(k).X * b
+            sumy = sumy + AddCurve(k).Y * b
 
         Next
 

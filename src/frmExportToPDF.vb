@@ -52,7 +52,7 @@ Public Class frmExportToPDF
         g_UseFixedSizeDots = chkFixed.Checked
         ' Size comes from the list position, not the item text: index 0 gives 0.3 and each step
         ' adds 0.1, so index 7 gives 1.0 and the last of 18 gives 2.0.
-        g_FixedDotSize = CSng(CSng(cmboFixedSize.SelectedIndex) * 0.1 + 0.3)
+        g_FixedDotSize = CSng(cmboFixedSize.SelectedIndex * 0.1 + 0.3)
         Me.DialogResult = DialogResult.OK
     End Sub
 
