@@ -461,7 +461,7 @@ Public Class LacePanel
             Return True
         End If
         If Not PointIn(d, item.StartPt, box) Then Return False
-        If item.Type = LaceItemType.LACEITEM_GIMP OrElse item.Type = LaceItemType.LACEITEM_CURVEDGIMP OrElse item.Type = LaceItemType.LACEITEM_LEAF OrElse item.Type > 6 Then
+        If item.Type = LaceItemType.LACEITEM_GIMP OrElse item.Type = LaceItemType.LACEITEM_CURVEDGIMP OrElse item.Type = LaceItemType.LACEITEM_LEAF OrElse item.Type > LaceItemType.LACEITEM_ROSEGROUND Then
             Return PointIn(d, item.EndPt, box)
         End If
         Return True

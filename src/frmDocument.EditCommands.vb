@@ -157,7 +157,7 @@ Partial Public Class frmDocument
                     If i.StartPt.X < TopLeft.X Then TopLeft.X = i.StartPt.X
                     If i.StartPt.Y < TopLeft.Y Then TopLeft.Y = i.StartPt.Y
                     If i.Type = LaceItemType.LACEITEM_GIMP OrElse i.Type = LaceItemType.LACEITEM_CURVEDGIMP OrElse i.Type = LaceItemType.LACEITEM_LEAF _
-                    OrElse i.Type > 6 Then
+                    OrElse i.Type > LaceItemType.LACEITEM_ROSEGROUND Then
                         If i.EndPt.X < TopLeft.X Then TopLeft.X = i.EndPt.X
                         If i.EndPt.Y < TopLeft.Y Then TopLeft.Y = i.EndPt.Y
                     End If

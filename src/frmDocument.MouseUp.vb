@@ -177,7 +177,7 @@ Partial Public Class frmDocument
                             ' leaf and any type value above 6 also need their end point.
                             If InLassoo(item.StartPt) Then Inside = True
                             If Inside Then
-                                If item.Type = LaceItemType.LACEITEM_GIMP OrElse item.Type = LaceItemType.LACEITEM_CURVEDGIMP OrElse item.Type = LaceItemType.LACEITEM_LEAF OrElse item.Type > 6 Then
+                                If item.Type = LaceItemType.LACEITEM_GIMP OrElse item.Type = LaceItemType.LACEITEM_CURVEDGIMP OrElse item.Type = LaceItemType.LACEITEM_LEAF OrElse item.Type > LaceItemType.LACEITEM_ROSEGROUND Then
                                     If InLassoo(item.EndPt) Then
                                         Inside = True
                                     Else
@@ -340,7 +340,7 @@ Partial Public Class frmDocument
                     ' drawing tools. Tool value 10 is stored as a shape item.
                     LaceItem.Type = CType(CurrentTool, LaceItemType)
                     If LaceItem.Type = LaceItemType.LACEITEM_CURVEDGIMP Then LaceItem.Type = LaceItemType.LACEITEM_GIMP
-                    If LaceItem.Type = CType(10, LaceItemType) Then LaceItem.Type = LaceItemType.LACEITEM_SHAPE
+                    If LaceItem.Type = LaceItemType.LACEITEM_STAR Then LaceItem.Type = LaceItemType.LACEITEM_SHAPE
                     Select Case CurrentTool
                         Case ToolType.TOOL_GIMP
                             LaceItem.Width = Draw.GimpWidth
@@ -501,7 +501,7 @@ Partial Public Class frmDocument
                     ' arrow mappings to LACEITEM_GIMP made above, so the stored item keeps the
                     ' tool's own type. The NOTXOR draw earlier used the mapped type.
                     LaceItem.Type = CType(CurrentTool, LaceItemType)
-                    If LaceItem.Type = CType(10, LaceItemType) Then LaceItem.Type = LaceItemType.LACEITEM_SHAPE
+                    If LaceItem.Type = LaceItemType.LACEITEM_STAR Then LaceItem.Type = LaceItemType.LACEITEM_SHAPE
                     ' With Shift held, a circle is centred on StartPt with the drag as its radii.
                     ' Start (100,100) and end (130,80) give radii 30 and 20, which makes the rect
                     ' (70,80)-(130,120).

@@ -655,7 +655,7 @@ Partial Public Class frmDocument
 
         If usedFixedSize Then
             Dim sf As Single
-            sf = 2.8346457
+            sf = PointsPerMM
             ' fixedSize is the full dot width before sf, so half of it is the radius around the
             ' point.
             dotsize = fixedSize / 2 * sf

@@ -611,8 +611,8 @@ Partial Public Class frmDocument
         ' The polar centre is at (3600, 3600 × PRatio). Y is divided by PRatio before the angle
         ' and radius are taken and multiplied back after, so the turn follows the grid's stretched
         ' circles.
-        Dim offX As Double = 3600
-        Dim offY As Double = 3600 * Grid.PRatio
+        Dim offX As Double = PolarRadius
+        Dim offY As Double = PolarRadius * Grid.PRatio
         'center our axis
         Xp = p.X
         Yp = p.Y

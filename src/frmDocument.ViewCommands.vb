@@ -43,7 +43,7 @@ Partial Public Class frmDocument
 
 		' The size is set only when the item becomes checked. Unchecking leaves Grid.DotSize
 		' unchanged.
-		If cmd.Checked = True Then Grid.DotSize = 1
+		If cmd.Checked = True Then Grid.DotSize = GridDotSize.Tiny
 		screen.Refresh()
 		CommandExecuted()
 	End Sub
@@ -51,7 +51,7 @@ Partial Public Class frmDocument
 	Private Sub CommandStandardDots_Executed(ByVal sender As Object, ByVal e As System.EventArgs) Handles CommandStandardDots.Executed
 		Dim cmd As DevComponents.DotNetBar.CheckBoxItem = TryCast(sender, DevComponents.DotNetBar.CheckBoxItem)
 
-		If cmd.Checked = True Then Grid.DotSize = 2
+		If cmd.Checked = True Then Grid.DotSize = GridDotSize.Standard
 		screen.Refresh()
 		CommandExecuted()
 	End Sub
@@ -59,7 +59,7 @@ Partial Public Class frmDocument
 	Private Sub CommandLargeDots_Executed(ByVal sender As Object, ByVal e As System.EventArgs) Handles CommandLargeDots.Executed
 		Dim cmd As DevComponents.DotNetBar.CheckBoxItem = TryCast(sender, DevComponents.DotNetBar.CheckBoxItem)
 
-		If cmd.Checked = True Then Grid.DotSize = 3
+		If cmd.Checked = True Then Grid.DotSize = GridDotSize.Large
 		screen.Refresh()
 		CommandExecuted()
 	End Sub
@@ -67,7 +67,7 @@ Partial Public Class frmDocument
 	Private Sub CommandNoLines_Executed(ByVal sender As Object, ByVal e As System.EventArgs) Handles CommandNoLines.Executed
 		Dim cmd As DevComponents.DotNetBar.CheckBoxItem = TryCast(sender, DevComponents.DotNetBar.CheckBoxItem)
 
-		If cmd.Checked = True Then Grid.Lines = 0
+		If cmd.Checked = True Then Grid.Lines = GridLineType.None
 		screen.Refresh()
 		CommandExecuted()
 	End Sub
@@ -75,7 +75,7 @@ Partial Public Class frmDocument
 	Private Sub CommandStandardLines_Executed(ByVal sender As Object, ByVal e As System.EventArgs) Handles CommandStandardLines.Executed
 		Dim cmd As DevComponents.DotNetBar.CheckBoxItem = TryCast(sender, DevComponents.DotNetBar.CheckBoxItem)
 
-		If cmd.Checked = True Then Grid.Lines = 1
+		If cmd.Checked = True Then Grid.Lines = GridLineType.Normal
 		screen.Refresh()
 		CommandExecuted()
 	End Sub
@@ -83,7 +83,7 @@ Partial Public Class frmDocument
 	Private Sub CommandTambourLines_Executed(ByVal sender As Object, ByVal e As System.EventArgs) Handles CommandTambourLines.Executed
 		Dim cmd As DevComponents.DotNetBar.CheckBoxItem = TryCast(sender, DevComponents.DotNetBar.CheckBoxItem)
 
-		If cmd.Checked = True Then Grid.Lines = 2
+		If cmd.Checked = True Then Grid.Lines = GridLineType.Tambour
 		screen.Refresh()
 		CommandExecuted()
 	End Sub
@@ -173,17 +173,17 @@ Partial Public Class frmDocument
 	''' </summary>
 	Private Sub SetMenuChecks()
 		CommandShowGrid.Checked = Grid.Show
-		CommandTinyDots.Checked = Grid.DotSize = 1
-		CommandStandardDots.Checked = Grid.DotSize = 2
-		CommandLargeDots.Checked = Grid.DotSize = 3
-		CommandNoLines.Checked = Grid.Lines = 0
-		CommandStandardLines.Checked = Grid.Lines = 1
-		CommandTambourLines.Checked = Grid.Lines = 2
-		CommandBasicGround.Checked = Grid.Ground = 1
-		CommandHoneycombGround.Checked = Grid.Ground = 3
-		CommandRosegroundGround.Checked = Grid.Ground = 2
-		CommandFlandersGround.Checked = Grid.Ground = 4
-		CommandKatGround.Checked = Grid.Ground = 5
+		CommandTinyDots.Checked = Grid.DotSize = GridDotSize.Tiny
+		CommandStandardDots.Checked = Grid.DotSize = GridDotSize.Standard
+		CommandLargeDots.Checked = Grid.DotSize = GridDotSize.Large
+		CommandNoLines.Checked = Grid.Lines = GridLineType.None
+		CommandStandardLines.Checked = Grid.Lines = GridLineType.Normal
+		CommandTambourLines.Checked = Grid.Lines = GridLineType.Tambour
+		CommandBasicGround.Checked = Grid.Ground = GridGround.Basic
+		CommandHoneycombGround.Checked = Grid.Ground = GridGround.Honeycomb
+		CommandRosegroundGround.Checked = Grid.Ground = GridGround.Roseground
+		CommandFlandersGround.Checked = Grid.Ground = GridGround.Flanders
+		CommandKatGround.Checked = Grid.Ground = GridGround.Kat
 		CommandSnapToGrid.Checked = Grid.Snap
 		CommandShowGridOnTop.Checked = Grid.ShowOnTop
 		' The lock switch shows "unlocked", so it is the inverse of Locked.
@@ -199,35 +199,35 @@ Partial Public Class frmDocument
 	End Sub
 
 	Private Sub CommandBasicGround_Executed(ByVal sender As Object, ByVal e As System.EventArgs) Handles CommandBasicGround.Executed
-		Grid.Ground = 1
+		Grid.Ground = GridGround.Basic
 		SetMenuChecks()
 		screen.Refresh()
 		CommandExecuted()
 	End Sub
 
 	Private Sub CommandHoneycombGround_Executed(ByVal sender As Object, ByVal e As System.EventArgs) Handles CommandHoneycombGround.Executed
-		Grid.Ground = 3
+		Grid.Ground = GridGround.Honeycomb
 		SetMenuChecks()
 		screen.Refresh()
 		CommandExecuted()
 	End Sub
 
 	Private Sub CommandRosegroundGround_Executed(ByVal sender As Object, ByVal e As System.EventArgs) Handles CommandRosegroundGround.Executed
-		Grid.Ground = 2
+		Grid.Ground = GridGround.Roseground
 		SetMenuChecks()
 		screen.Refresh()
 		CommandExecuted()
 	End Sub
 
 	Private Sub CommandFlandersGround_Executed(ByVal sender As Object, ByVal e As System.EventArgs) Handles CommandFlandersGround.Executed
-		Grid.Ground = 4
+		Grid.Ground = GridGround.Flanders
 		SetMenuChecks()
 		screen.Refresh()
 		CommandExecuted()
 	End Sub
 
 	Private Sub CommandKatGround_Executed(ByVal sender As Object, ByVal e As System.EventArgs) Handles CommandKatGround.Executed
-		Grid.Ground = 5
+		Grid.Ground = GridGround.Kat
 		SetMenuChecks()
 		screen.Refresh()
 		CommandExecuted()

@@ -274,7 +274,7 @@ Partial Public Class frmDocument
             Else
                 pts.Add(i.StartPt)
                 If i.Type = LaceItemType.LACEITEM_GIMP OrElse i.Type = LaceItemType.LACEITEM_CURVEDGIMP OrElse
-                   i.Type = LaceItemType.LACEITEM_LEAF OrElse (i.Type > 6 AndAlso i.Type <> LaceItemType.LACEITEM_TEXT) Then
+                   i.Type = LaceItemType.LACEITEM_LEAF OrElse (i.Type > LaceItemType.LACEITEM_ROSEGROUND AndAlso i.Type <> LaceItemType.LACEITEM_TEXT) Then
                     pts.Add(i.EndPt)
                 End If
                 If i.Type = LaceItemType.LACEITEM_TEXT Then
