@@ -10,7 +10,7 @@ Imports ExpTreeLib
 Partial Public Class frmDocument
     Inherits DevComponents.DotNetBar.Office2007Form
 
-    '#65 Doc level values
+    'Doc level values
 
     ''' <summary>
     ''' Reads curve records until a header with NumElements = -1. That terminator still carries a
@@ -114,7 +114,6 @@ Partial Public Class frmDocument
         End If
     End Sub
 
-    'Methods changed to handle itemlist, #65
 
 #Region "Edit Menu commands"
 
@@ -323,7 +322,7 @@ Partial Public Class frmDocument
             Dim frm As frmMain = TryCast(Me.ParentForm, frmMain)
             'change screen cursor
             SetPasteCursor()
-            '# 21 - allows the pasting of points at an individually selected point, position initialised in LaceLayers.contextmenustripPaste_Opening
+            'allows the pasting of points at an individually selected point
             PastePoint = New Point(-1, -1)
         Else
             DoPaste()
@@ -853,7 +852,6 @@ Partial Public Class frmDocument
         Dim zsc As SliderItem = frm.zoomSliderCtrl
         If zsc Is Nothing Then Exit Sub
 
-        'especially at first commissioning, issues about the value of ScaleFactor versus the data value
         Dim data As Integer
         data = zsc.Value
         ' Values below 100 map linearly onto 25 to 100 percent, and values from 100 up add 4

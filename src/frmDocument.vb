@@ -148,7 +148,7 @@ Partial Public Class frmDocument
     Public MovingActive As Boolean
     Public DrawingActive As Boolean
     Public DraggingActive As Boolean
-    Public ShiftPressed As Boolean 'Ctrl or Shift button pressed
+    Public ShiftPressed As Boolean 'Shift button pressed
     Public DraggingOrigin As Boolean
     Public DraggingGuideline As Boolean
     Public Motifing As Boolean
