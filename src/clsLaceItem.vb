@@ -279,7 +279,7 @@ Public Class clsLaceItem
         Dim UserOuterBrush, UserInnerBrush As SolidBrush
 
         Dim DrawColour, OldColour, OuterColour As Color
-        Dim DBGWidth As Single
+        Dim PenWidth As Single
         Dim parent As frmMain
 
         DrawColour = Color.Empty
@@ -308,7 +308,7 @@ Public Class clsLaceItem
         End If
 
         DrawColour = DrawingItem.Colour
-        DBGWidth = DrawingItem.Width
+        PenWidth = DrawingItem.Width
         OldColour = DrawingItem.Colour
         OuterColour = Color.Black
 
@@ -360,18 +360,18 @@ Public Class clsLaceItem
 
             If doc.PrintingActive AndAlso Not doc.PrintItems.PrintInColour Then
                 DrawColour = Color.Black
-                DBGWidth = DrawingItem.Width
+                PenWidth = DrawingItem.Width
                 ' Printing halves pen widths, so width 4 prints at 2.
-                If doc.PrintingActive Then DBGWidth = DBGWidth / 2
+                If doc.PrintingActive Then PenWidth = PenWidth / 2
             Else
                 If DrawingItem.Type = LaceItemType.LACEITEM_TEXT Then
                     DrawColour = DrawingItem.Colour
-                    DBGWidth = 1
-                    If doc.PrintingActive Then DBGWidth = DBGWidth / 2
+                    PenWidth = 1
+                    If doc.PrintingActive Then PenWidth = PenWidth / 2
                 Else
                     DrawColour = DrawingItem.Colour
-                    DBGWidth = DrawingItem.Width
-                    If doc.PrintingActive Then DBGWidth = DBGWidth / 2
+                    PenWidth = DrawingItem.Width
+                    If doc.PrintingActive Then PenWidth = PenWidth / 2
                 End If
             End If
 
@@ -407,9 +407,9 @@ Public Class clsLaceItem
         ' it.
         ArrowSize = 6 / doc.ScaleFactor
 
-        UserOuterPen = New Pen(DrawColour, DBGWidth)
+        UserOuterPen = New Pen(DrawColour, PenWidth)
         UserInnerBrush = New SolidBrush(DrawColour)
-        InnerPen = New Pen(DrawColour, DBGWidth)
+        InnerPen = New Pen(DrawColour, PenWidth)
         UserOuterBrush = New SolidBrush(OldColour)
 
         Select Case DrawingItem.Type
@@ -1183,15 +1183,15 @@ Public Class clsLaceItem
         Dim x As Single
         Dim y As Single
 
-        ' The local x and y swap roles here. The result is Start + p.Y·(cosθ, sinθ) + p.X·(−sinθ,
-        ' cosθ). p.Y is distance along direction θ and p.X is the sideways offset. For example, θ
-        ' = 0, p = (−3, 10) and Start = (100, 50) give (110, 47).
-        x = p.X * Math.Cos(theta) + p.Y * Math.Sin(theta)
-        y = -(p.X) * Math.Sin(theta) + p.Y * Math.Cos(theta)
-        y += Start.X
-        x += Start.Y
+        ' The result is Start + p.Y·(cosθ, sinθ) + p.X·(−sinθ, cosθ). p.Y is distance along
+        ' direction θ and p.X is the sideways offset. For example, θ = 0, p = (−3, 10) and
+        ' Start = (100, 50) give (110, 47).
+        y = p.X * Math.Cos(theta) + p.Y * Math.Sin(theta)
+        x = -(p.X) * Math.Sin(theta) + p.Y * Math.Cos(theta)
+        x += Start.X
+        y += Start.Y
 
-        Return New Point(y, x)
+        Return New Point(x, y)
 
 
     End Function

@@ -284,15 +284,13 @@ Partial Public Class frmDocument
     ''' and local X runs across it. With theta 0, (-3, 10) lands at Start + (10, -3).
     ''' </summary>
     Public Function CalcPDFArrowPoint(ByVal p As PointF, ByVal theta As Single, ByVal Start As PointF) As PointF
-        Dim pNew As PointF
-        Dim a As New Single
-        Dim b As New Single
-        a = CSng(p.X * Math.Cos(theta) + p.Y * Math.Sin(theta))
-        b = CSng(-1 * p.X * Math.Sin(theta) + p.Y * Math.Cos(theta))
-        b = b + Start.X
-        a = a + Start.Y
-        pNew = New PointF(b, a)
-        Return pNew
+        Dim y As New Single
+        Dim x As New Single
+        y = CSng(p.X * Math.Cos(theta) + p.Y * Math.Sin(theta))
+        x = CSng(-1 * p.X * Math.Sin(theta) + p.Y * Math.Cos(theta))
+        x = x + Start.X
+        y = y + Start.Y
+        Return New PointF(x, y)
     End Function
 
     Public Sub DrawPDFSuperCurve(ByRef pdf As Doc, Item As clsLaceItem, pageheight As Single)
