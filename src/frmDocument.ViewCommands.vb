@@ -105,7 +105,7 @@ Partial Public Class frmDocument
 		Dim mousepos As New Point(e.X, e.Y)
 		' The point is captured before CommandZoom.Execute changes ScaleFactor, so ZoomToPoint can
 		' keep the same spot under the cursor after the zoom.
-		Dim screenpoint As New Point(mousepos) : screen.ToGlobal(screenpoint)
+		Dim globalpoint As New Point(mousepos) : screen.ToGlobal(globalpoint)
 
 		Me.SuspendLayout()
 		' zooming is True only while the zoom command runs and the scroll is repositioned. It is
@@ -120,7 +120,7 @@ Partial Public Class frmDocument
 				If CurrZoom < 0 Then CurrZoom = 0
 				CommandZoom.SetValue("Value", CurrZoom)
 				CommandZoom.Execute()
-				ZoomToPoint(mousepos, screenpoint)
+				ZoomToPoint(mousepos, globalpoint)
 			End If
 		End If
 
@@ -130,7 +130,7 @@ Partial Public Class frmDocument
 				If CurrZoom > 200 Then CurrZoom = 200
 				CommandZoom.SetValue("Value", CurrZoom)
 				CommandZoom.Execute()
-				ZoomToPoint(mousepos, screenpoint)
+				ZoomToPoint(mousepos, globalpoint)
 			End If
 		End If
 
