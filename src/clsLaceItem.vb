@@ -1035,10 +1035,9 @@ Public Class clsLaceItem
                 If item.Elements.Count = 0 Then Exit Sub
 
                 ' This is recomputed on every draw because twist positions index directly into
-                ' Curve100Points.
-                CalculateCurve100Points(doc)
-                Dim CurvePts As clsLaceItem = Me
-                If doc.PrintingActive Then CurvePts = item : item.CalculateCurve100Points(doc)
+                ' Curve100Points. Printing takes them from the print-shifted copy.
+                Dim CurvePts As clsLaceItem = If(doc.PrintingActive, item, Me)
+                CurvePts.CalculateCurve100Points(doc)
 
                 For Each localtwist In item.Twists
                     '
