@@ -96,7 +96,6 @@ Public Class clsGlobalPrefs
                         Dim x = New XmlSerializer(GetType(clsGlobalPrefs))
                         Using sr = New StreamReader(FName)
                             Dim l = CType(x.Deserialize(sr), clsGlobalPrefs)
-                            sr.Close()
                             Return l
                         End Using
                     End If
@@ -190,7 +189,6 @@ Public Class clsRulerPrefs
                         Dim x = New XmlSerializer(GetType(clsRulerPrefs))
                         Using sr = New StreamReader(FName)
                             Dim l = CType(x.Deserialize(sr), clsRulerPrefs)
-                            sr.Close()
                             Return l
                         End Using
                     End If

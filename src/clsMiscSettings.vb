@@ -36,7 +36,6 @@ Public Class clsMiscSettings
                     Dim xmlSer As New System.Xml.Serialization.XmlSerializer(GetType(clsMiscSettings))
                     Using sReader As New StreamReader(sFile)
                         Dim obj As clsMiscSettings = CType(xmlSer.Deserialize(sReader), clsMiscSettings)
-                        sReader.Close()
                         Return obj
                     End Using
                 End If

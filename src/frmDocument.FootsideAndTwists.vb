@@ -198,7 +198,6 @@ Partial Public Class frmDocument
                     If sz > 20 Then sz = 20
 
                     Steps = f.selNumOfDots
-                    If Steps < 1.0# Then Steps = 1
                 End Using
             End If
 

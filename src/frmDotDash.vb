@@ -19,7 +19,6 @@ Public Class frmDotDash
 
   Private Sub cmdOK_Click(sender As System.Object, e As System.EventArgs) Handles cmdOK.Click
     If Not Integer.TryParse(txtNumDots.Text, selNumOfDots) Then
-      Me.DialogResult = Windows.Forms.DialogResult.None
       txtNumDots.Focus()
       Exit Sub
     End If
@@ -29,7 +28,6 @@ Public Class frmDotDash
     ' themselves.
     If txtOffsetAngle.Visible Then
       If Not Integer.TryParse(txtOffsetAngle.Text, selOffsetAngle) Then
-        Me.DialogResult = Windows.Forms.DialogResult.None
         txtOffsetAngle.Focus()
         Exit Sub
       End If
