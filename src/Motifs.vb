@@ -25,7 +25,7 @@ Public Class MotifCollection
     End Sub
     ''' <summary>
     ''' Never returns Nothing. A missing settings folder, an empty file or a read error all give an
-    ''' empty collection.
+    ''' empty collection; a read error of the library is shown first.
     ''' </summary>
     Public Shared Function LoadDefault(Optional ByVal FileName As String = "") As MotifCollection
         If Directory.Exists(AppSettingsFolder) Then
@@ -51,6 +51,15 @@ Public Class MotifCollection
                     End If
                 End If
             Catch ex As Exception
+                ' An unreadable library is kept as motifs.xml.bad, so that the next save does not
+                ' lose the motifs it holds. A backup being restored is only reported as empty.
+                If FileName = "" Then
+                    MsgBox("Error loading motifs:" & ex.Message)
+                    Try
+                        File.Copy(FName, FName & ".bad", True)
+                    Catch
+                    End Try
+                End If
                 Return New MotifCollection
             End Try
         End If

@@ -167,6 +167,17 @@ Public Class MotifTests
                 Assert.Single(mc.Folders)
                 Assert.Equal({"kept"}, mc.Folders.SelectMany(Function(f) f.Sections).SelectMany(Function(s) s.Motifs).Select(Function(x) x.MotifName))
             Next
+
+            ' An unreadable library is shown when a design loads it, and kept before a save.
+            File.WriteAllText(Globals.AppSettingsFolder & "motifs.xml", "<MotifCollection>")
+            texts.Clear()
+            Answering(Sub() m.cmdNew.PerformClick(), Function(f)
+                                                         texts.Add(MessageText(f))
+                                                         Return DialogResult.OK
+                                                     End Function)
+            Assert.StartsWith("Error loading motifs:", Assert.Single(texts))
+            ActiveDoc(m).MyMotifs.SaveMotifCollection()
+            Assert.Equal("<MotifCollection>", File.ReadAllText(Globals.AppSettingsFolder & "motifs.xml.bad"))
         Finally
             Close(m)
         End Try
