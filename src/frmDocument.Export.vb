@@ -301,8 +301,8 @@ Partial Public Class frmDocument
         Return pdf
     End Function
 
-    ' One item through its PDF routine. The routines get a copy, as the leaf and fan routines
-    ' change the item they draw; layer colours stand in for item colours as on the screen.
+    ' One item through its PDF routine. The routines get a copy, as the fan routine changes the
+    ' item it draws; layer colours stand in for item colours as on the screen.
     Private Sub DrawPDFItem(ByVal pdf As Doc, ByVal itm As clsLaceItem, ByVal pageheight As Single, ByVal UseFixedSizeDots As Boolean, ByVal FixedDotSize As Single)
         Dim Item As New clsLaceItem(itm)
         If Layers.UseLayerColours Then Item.Colour = Layers.Colour(itm.Layer)

@@ -818,9 +818,9 @@ Partial Public Class frmDocument
         ' A zero-length leaf has no direction for its control points, so nothing is drawn.
         If Item.StartPt.X = Item.EndPt.X AndAlso Item.StartPt.Y = Item.EndPt.Y Then Exit Sub
         i = New clsLaceItem(0)
-        ' SetFanControlPoints works on Item, so i keeps the original values. The second side is
-        ' built from them with start and end swapped, so the two Beziers join into one closed
-        ' outline.
+        ' SetFanControlPoints works on Item, so i keeps the original values, which Item gets back
+        ' once both sides are built. The second side is built from them with start and end
+        ' swapped, so the two Beziers join into one closed outline.
         i.CopyItem(Item)
 
         ' Size is set from three times the width before the control points are computed, and the
@@ -851,6 +851,7 @@ Partial Public Class frmDocument
         Dim p6 As PointF = ScalePDFPoint(Item.EndPt)
         Dim p7 As PointF = ScalePDFPoint(Item.CtrlPt1)
         Dim p8 As PointF = ScalePDFPoint(Item.CtrlPt2)
+        Item.CopyItem(i)
 
         NormalisePoint(p5, pageheight)
         NormalisePoint(p6, pageheight)
